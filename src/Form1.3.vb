@@ -6,8 +6,10 @@ Partial Public Class Form1
 
 #Region "Variables Definition"
     Dim hFontLetra, hFontNumero As Font
-    Public GroupBoxA() As GroupBox
-    Public LabelA() As Label
+    Public GroupBoxA(7) As GroupBox
+    Public LabelA(7) As Label
+    Public LabelB(7) As Label
+    Public RadioButtonA(7, 2) As RadioButton
 #End Region
 
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
@@ -551,6 +553,22 @@ Partial Public Class Form1
 
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
         OpenExample = True : OpenSpectrumTxt()
+    End Sub
+
+    Private Sub OpenExampleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenExampleToolStripMenuItem.Click
+        Button13_Click(sender, e)
+    End Sub
+
+    Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
+        Button6_Click(sender, e)
+    End Sub
+
+    Private Sub TypeInDataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TypeInDataToolStripMenuItem.Click
+        Button4_Click(sender, e)
+    End Sub
+
+    Private Sub EraseSpectrumDataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EraseSpectrumDataToolStripMenuItem.Click
+        Button3_Click(sender, e)
     End Sub
 
 End Class

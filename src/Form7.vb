@@ -56,6 +56,75 @@ Partial Public Class Form7
         HScrollBar1.BringToFront()
     End Sub
 
+    ''' <summary>
+    ''' Plots the peaks of Form1.DataGridView1: the rows with a numeric m/z and abundance, ascending
+    ''' m/z in GX and percent of the tallest in GY.
+    ''' </summary>
+    Public Sub Graph()
+        Dim M(Form1.DataGridView1.Rows.Count) As Double, A(Form1.DataGridView1.Rows.Count) As Double
+        NPeaks = 0
+        For Each Row As DataGridViewRow In Form1.DataGridView1.Rows
+            If IsNumeric(Row.Cells(1).Value) And IsNumeric(Row.Cells(2).Value) Then
+                M(NPeaks) = CDbl(Row.Cells(1).Value)
+                A(NPeaks) = CDbl(Row.Cells(2).Value)
+                NPeaks += 1
+            End If
+        Next
+        Array.Sort(M, A, 0, NPeaks)
+        ReDim GX(NPeaks), GY(NPeaks), LabPeakMass(NPeaks + 1), LabPeakX(NPeaks + 1), LabPeakY(NPeaks + 1)
+        GYmax = 0
+        For i As Short = 1 To NPeaks
+            GYmax = Math.Max(GYmax, A(i - 1))
+        Next
+        For i As Short = 1 To NPeaks
+            GX(i) = M(i - 1)
+            GY(i) = If(GYmax > 0, 100 * A(i - 1) / GYmax, 0)
+        Next
+        If NPeaks > 0 Then
+            GYmax = 100
+            GXmin = GX(1)
+            GXmax = GX(NPeaks)
+        End If
+        ' 25 pixels per m/z unit in Expand mode, as Form5a draws the molecular isotope peaks;
+        ' otherwise the whole span fits the panel, and the numbers stay apart at 20 pixels or more.
+        If Expand Then
+            hmult = 25
+        Else
+            hmult = Math.Max(1, Int((Panel1.Width - 85) / (Int(GXmax) - Int(GXmin) + 2)))
+        End If
+        If hmult < 2 Then
+            HE = 1
+        ElseIf hmult < 5 Then
+            HE = 2
+        Else
+            HE = 3
+        End If
+        ' 100 % leaves 25 pixels above the peak for its label under the picture's top.
+        vmult = (Int(0.848 * PictureBox1.Height) - 25) / 100
+        NLabPeaks = 0
+        GPlot()
+        PictureBox1.Image = MyBit
+    End Sub
+
+    Private Sub HScrollBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        PictureBox1.Left = -HScrollBar1.Value
+        RScr = (HScrollBar1.Value + Panel1.Width / 2) / PictureBox1.Width
+    End Sub
+
+    Private Sub HScrollBar1_Scroll(ByVal sender As Object, ByVal e As ScrollEventArgs)
+        HScrollBar1_ValueChanged(sender, e)
+    End Sub
+
+    Private Sub Form7_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If PictureBox1.Width > Panel1.Width Then
+            HScrollBar1.Enabled = True
+            HScrollBar1.Maximum = PictureBox1.Width - Panel1.Width + 300 + HScrollBar1.LargeChange - 1
+        Else
+            HScrollBar1.Value = 0
+            HScrollBar1.Enabled = False
+        End If
+    End Sub
+
     Public Sub GPlot()
 
         ' ScaleTrace must run first. It replaces MyBit with a new white bitmap and sets BSL and
