@@ -71,10 +71,10 @@ Partial Public Class Form1
             fs.Close()
             Form7.PictureBox2.Image = dibImage
             Form7.PictureBox3.Image = dibImage
-            ' These sizes are read after AutoSize and the new image, so they are the picture's own
-            ' size.
-            FPOrigWidth = Form7.PictureBox2.Width
-            FPOrigHeight = Form7.PictureBox2.Height
+            ' Form7 has not loaded yet, so its AutoSize may not have sized the box: the picture's own
+            ' size is read from the image.
+            FPOrigWidth = dibImage.Width
+            FPOrigHeight = dibImage.Height
             Form11.RichTextBox1.LoadFile(DirName + "\" + NameOfSpecSubs + ".rtf")
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -141,15 +141,14 @@ Partial Public Class Form1
             RichTextBox1.Text = ""
             Dim S As String
             S = DataGridView2.Item(0, e.RowIndex).Value
-            ' "~" is the SendKeys code for Enter. Once the formula text has been typed in, the
-            ' KeyDown handler sees Enter and runs ButtonGoFormula_Click.
-            S = S & "~"
             VemDaTable = True
             ' The keys go through RichTextBox1_KeyPress one at a time, so digits get the subscript
             ' font just as typed ones do. DoEvents lets them be processed while VemDaTable is
-            ' still True.
+            ' still True; the formula is read once they are all in (an Enter sent with them may
+            ' arrive before the letters).
             SendKeys.Send(S)
             Application.DoEvents()
+            ButtonGoFormula_Click(Nothing, New EventArgs)
             VemDaTable = False
         End If
     End Sub
@@ -313,11 +312,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    ''' <summary>
-    ''' This handler is bound to CheckedChanged, not Click, so it also runs when code changes
-    ''' Checked.
-    ''' </summary>
-    Private Sub RadioButton14_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton14.CheckedChanged
+    Private Sub RadioButton14_Click(sender As Object, e As EventArgs) Handles RadioButton14.Click
         If RadioButton14.Checked = True Then
             MayMust(7) = 0
         Else : MayMust(7) = 1
@@ -456,10 +451,10 @@ Partial Public Class Form1
             TabControl1.SelectTab(2) : RichTextBox1.Focus() : RichTextBox1.Text = ""
             Dim S As String
             S = DataGridView2.Item(0, e.RowIndex).Value
-            S = S & "~"
             VemDaTable = True
             SendKeys.Send(S)
             Application.DoEvents()
+            ButtonGoFormula_Click(Nothing, New EventArgs)
             VemDaTable = False
         End If
     End Sub

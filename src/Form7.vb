@@ -86,11 +86,12 @@ Partial Public Class Form7
             GXmax = GX(NPeaks)
         End If
         ' 25 pixels per m/z unit in Expand mode, as Form5a draws the molecular isotope peaks;
-        ' otherwise the whole span fits the panel, and the numbers stay apart at 20 pixels or more.
+        ' otherwise the span fits the panel as designed (424 pixels less the 85 of the margins), at
+        ' 1 pixel per unit or more.
         If Expand Then
             hmult = 25
         Else
-            hmult = Math.Max(1, Int((Panel1.Width - 85) / (Int(GXmax) - Int(GXmin) + 2)))
+            hmult = Math.Max(1, Int(339 / (Int(GXmax) - Int(GXmin) + 2)))
         End If
         If hmult < 2 Then
             HE = 1

@@ -33,7 +33,7 @@ Public Declare Function SetTextColor Lib "gdi32" (ByVal hdc As IntPtr, ByVal crC
 Public Declare Function DeleteObject Lib "gdi32" (ByVal hObject As IntPtr) As Integer
 Public Declare Function GetDC Lib "user32" (ByVal hwnd As IntPtr) As IntPtr
 Public Declare Function SetBkMode Lib "gdi32" (ByVal hdc As IntPtr, ByVal nBkMode As Integer) As Integer
-Public Declare Function TextOut Lib "gdi32" Alias "TextOutA" (ByVal hdc As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal lpString As String, ByVal nCount As Integer) As Integer
+Public Declare Function TextOut Lib "gdi32" Alias "TextOutA" (ByVal hdc As IntPtr, ByVal x As Integer, ByVal y As Integer, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpString As String, ByVal nCount As Integer) As Integer
 Public Declare Function MoveToEx Lib "gdi32" (ByVal hdc As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal Null As Integer) As Integer 'in C++: LPPOINT lpPoint = NULL
 Public Declare Function LineTo Lib "gdi32" (ByVal hdc As IntPtr, ByVal x As Integer, ByVal y As Integer) As Integer
 

@@ -13,6 +13,7 @@ Imports Xunit.Abstractions
 Friend Module ProgramHarness
     Private UiThread As Thread, Pump As Control, Stuck As Boolean
     Private ReadOnly Answers As New Queue(Of String())
+    Private ReadOnly Seen As New HashSet(Of Form)
     ''' <summary>The dialogs answered in this test, each as "caption: text".</summary>
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Exceptions that the program's event handlers let out in this test.</summary>
@@ -60,7 +61,11 @@ Friend Module ProgramHarness
                                            err = ExceptionDispatchInfo.Capture(ex)
                                        End Try
                                    End Sub)
-        If Not run.AsyncWaitHandle.WaitOne(seconds * 1000) Then Stuck = True : Throw New TimeoutException("test body still running after " & seconds & " s")
+        If Not run.AsyncWaitHandle.WaitOne(seconds * 1000) Then
+            ' Mono's runner would wait for the stuck thread for ever when it unloads the tests.
+            Stuck = True : AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Environment.Exit(1)
+            Throw New TimeoutException("test body still running after " & seconds & " s")
+        End If
         If err IsNot Nothing Then err.Throw()
     End Sub
 
@@ -115,11 +120,12 @@ Friend Module ProgramHarness
     End Function
 
     ' Mono shows MsgBox as a MessageBoxForm (text in msgbox_text), InputBox as a form with a
-    ' TextBox, and a file dialog as a form, kept for the next showing, whose owner (the FileDialog)
-    ' has a fileNameComboBox. Only the last modal form still waiting for its DialogResult is answered.
+    ' TextBox, and a file dialog as a form, kept for its next showing, whose owner (the FileDialog)
+    ' has a fileNameComboBox. The last modal form shown is answered, once per showing.
     Private Sub Tick(s As Object, e As EventArgs)
-        Dim w = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.DialogResult = DialogResult.None)
+        Dim w = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso Not Seen.Contains(x))
         If w Is Nothing Then Return
+        Seen.Add(w) : AddHandler w.VisibleChanged, Sub() Seen.Remove(w)
         Dim a = If(Answers.Count > 0, Answers.Dequeue(), {"Cancel", Nothing})
         Messages.Add(w.Text & ": " & If(Field(w, "msgbox_text"), String.Join(" ", All(w).OfType(Of Label).Select(Function(l) l.Text))))
         Dim box As Control = If(Field(Field(w, "owner"), "fileNameComboBox"), All(w).OfType(Of TextBox).FirstOrDefault())

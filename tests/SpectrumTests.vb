@@ -42,16 +42,17 @@ Public Class Spectrum
         Dim good = TempFile("Three Peaks.txt", vbTab & "58" & vbTab & "10", vbTab & "41" & vbTab & "20", vbTab & "43" & vbTab & "50")
         Dim bad = TempFile("Bad.txt", vbTab & "41" & vbTab & "20", "abc def")
         UI(Sub()
-               Answer("Open", good) : Answer("OK") ' the file has no .emf picture beside it: a message
+               Answer("Open", good) : Answer("OK")
                Click(F.Form1.Button5)
+               Assert.Contains("Three Peaks.emf", Messages(1)) ' no picture beside the file
                Assert.Equal({"58 10", "41 20", "43 50"}, Grid())
                Assert.EndsWith(" - Three Peaks", F.MDIParent1.Text)
                Assert.Equal(3, NPeaks)
                Assert.Equal(41.0, GX(1))
                Messages.Clear()
                Answer("Open", bad) : Answer("OK")
-               Click(F.Form1.Button5)
-               Assert.Equal(2, Messages.Count)
+               Click(F.MDIParent1.OpenToolStripMenuItem) ' File > Open
+               Assert.Contains("""abc""", Messages(1))
            End Sub)
     End Sub
 
@@ -60,8 +61,14 @@ Public Class Spectrum
                Answer("OK") : Click(F.Form1.Button4)
                Assert.Equal("End Typing", F.Form1.Button4.Text)
                Assert.Empty(Grid())
-               F.Form1.DataGridView1.Rows.Add(Nothing, "43", "50")
-               F.Form1.DataGridView1.Rows.Add(Nothing, "58", "100")
+               Dim g = F.Form1.DataGridView1
+               For Each cells In {({"43", "50"}), ({"58", "100"})} ' typed into the new row's editing box
+                   Dim r = g.NewRowIndex
+                   For c = 1 To 2
+                       g.CurrentCell = g(c, r) : g.BeginEdit(True)
+                       g.EditingControl.Text = cells(c - 1) : g.EndEdit()
+                   Next
+               Next
                Answer("OK", "Typed Substance") : Click(F.Form1.Button4)
                Assert.Equal("Type In Data", F.Form1.Button4.Text)
                Assert.Equal("Typed Substance", NameOfSpecSubs)
@@ -110,9 +117,13 @@ Public Class Spectrum
                Assert.Equal(25, hmult)
                Click(F.Form7.Button1)
                Assert.True(hmult < 25)
-               Plot(40, 10, 320, 100, 600, 50)
+               Plot(40, 10, 500, 100, 900, 50)
+               F.Form7.Width = 500 ' narrowed by the user (Mono lets Form7 grow past its MaximumSize)
                Assert.True(F.Form7.HScrollBar1.Enabled)
+               F.Form7.HScrollBar1.Value = 100
+               Assert.Equal(-100, F.Form7.PictureBox1.Left)
                F.Form1.LoadData()
+               Assert.False(F.Form7.HScrollBar1.Enabled)
            End Sub)
     End Sub
 
