@@ -120,6 +120,7 @@ Partial Public Class Form1
         Form4.Label2.Text = ""
         Form4.Label3.Text = ""
         ' DoEvents lets Form5a paint before IsotPeaks runs on the UI thread.
+        Form5a.MdiParent = MDIParent1
         Form5a.Show()
         Application.DoEvents()
         IsotPeaks()
@@ -369,6 +370,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
+        Form4.MdiParent = MDIParent1
         Form4.Show()
         Form4.RichTextBox2.Text = ""
         Dim J As Short
@@ -397,6 +399,7 @@ Partial Public Class Form1
         If TypingData Then Exit Sub
         DataGridView1.CurrentCell.Selected = True
         If Form3.Visible = False Then
+            Form3.MdiParent = MDIParent1
             Form3.Show() : Form3.Left = 0 : Form3.Top = Me.Height : Form3.BringToFront()
         End If
         ParentIndex = e.RowIndex

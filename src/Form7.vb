@@ -201,10 +201,10 @@ Partial Public Class Form7
         ' Example: Inic 41, Fin 299 and hmult 2 give 259 * 2 + 85 = 603 px. The width is never
         ' below 220.
         If PictureBox1.Width < 220 Then PictureBox1.Width = 220
-        ' The form is widened to keep 50 px beside the picture, but MaximumSize caps it at 800, so
+        ' The form is widened to keep 50 px beside the picture, up to its MaximumSize (800), so
         ' wider spectra rely on the scroll bar.
         If PictureBox1.Width > Me.Width - 50 Then
-            Me.Width = PictureBox1.Width + 50
+            Me.Width = Math.Min(PictureBox1.Width + 50, MaximumSize.Width)
             Me.BringToFront()
         End If
 
@@ -740,6 +740,7 @@ Partial Public Class Form7
         ExpandToCompareWithCalculatedIsotopePeaksToolStripMenuItem.Visible = True
         ToolStripMenuItem5.Visible = False
         Expand = False
+        Width = 440
         Form1.Button7_Click(Nothing, New System.EventArgs)
     End Sub
 

@@ -146,6 +146,7 @@ Public Class MDIParent1
 
         FileClose(1)
 
+        Form1.MdiParent = Me
         Form1.Show()
         Form1.Width = 552
         Form1.DataGridView2.Columns(1).DefaultCellStyle.Font = FontFormula
@@ -165,6 +166,7 @@ Public Class MDIParent1
         Form5.Top = Form6.Top
         Form5.Height = Form6.Height
 
+        Form7.MdiParent = Me
         Form7.Show()
         Form7.Top = 0
         Form7.Left = Form1.Width
@@ -230,6 +232,7 @@ Public Class MDIParent1
         AddHandler statusTimer.Tick, AddressOf timer_Tick
 
 
+        Form11.MdiParent = Me
         Form11.Show()
 
         Timer1.Enabled = True
@@ -610,6 +613,7 @@ FimTick:
         If ElementsTableToolStripMenuItem1.Text = "Elements Table" Then
             ToolStrip2.Visible = True
             DomainUpDown1.Visible = False
+            Form10.MdiParent = Me
             Form10.Show()
             Form10.Left = 0
             Form10.Top = 0
@@ -640,6 +644,7 @@ FimTick:
 
     Private Sub LargerGraphOfAtomicIsotopePeaksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargerGraphOfAtomicIsotopePeaksToolStripMenuItem.Click
         If LargerGraphOfAtomicIsotopePeaksToolStripMenuItem.Text = "Larger Graph Of Atomic Isotope Peaks" Then
+            Form5.MdiParent = Me
             Form5.Show()
             LargerGraphOfAtomicIsotopePeaksToolStripMenuItem.Text = "Close Larger Graph Of Atomic Isotope Peaks"
         Else
@@ -662,6 +667,7 @@ FimTick:
     End Sub
 
     Private Sub Form4ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form4ToolStripMenuItem.Click
+        Form4.MdiParent = Me
         Form4.Show()
     End Sub
 
@@ -766,6 +772,7 @@ TrataErro:
         If ShowCalculatedToolStripMenuItem.Text = "Show Calculated Possible Formulas For ..." Then
             ShowCalculatedToolStripMenuItem.Text = "Hide Calculated Possible Formulas For ..."
             If Form3.Visible = False Then
+                Form3.MdiParent = Me
                 Form3.Show()
                 Form3.Left = 0
                 Form3.Top = Form1.Height

@@ -113,12 +113,14 @@ Public Class Spectrum
                Assert.Equal({0, 40.0, 100.0, 20.0}, GY)
                F.Form1.LoadData()
                Assert.Equal({41, 55, 69, 83, 97, 111, 126, 139, 154}, LabPeakMass.Skip(1).Take(NLabPeaks).Select(Function(m) CInt(m)))
-               Click(F.Form7.Button1)
+               Click(F.Form7.ExpandToCompareWithCalculatedIsotopePeaksToolStripMenuItem)
                Assert.Equal(25, hmult)
-               Click(F.Form7.Button1)
+               Assert.Equal(F.Form7.MaximumSize.Width, F.Form7.Width) ' issue #9
+               Assert.True(F.Form7.HScrollBar1.Enabled)
+               Click(F.Form7.ToolStripMenuItem5)
                Assert.True(hmult < 25)
+               Assert.Equal(440, F.Form7.Width)
                Plot(40, 10, 500, 100, 900, 50)
-               F.Form7.Width = 500 ' narrowed by the user (Mono lets Form7 grow past its MaximumSize)
                Assert.True(F.Form7.HScrollBar1.Enabled)
                F.Form7.HScrollBar1.Value = 100
                Assert.Equal(-100, F.Form7.PictureBox1.Left)
