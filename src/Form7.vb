@@ -100,8 +100,9 @@ Partial Public Class Form7
         Else
             HE = 3
         End If
-        ' 100 % leaves 25 pixels above the peak for its label under the picture's top.
-        vmult = (Int(0.848 * PictureBox1.Height) - 25) / 100
+        ' 100 % leaves 45 pixels above the peak under the picture's top, for the "%" sign and the
+        ' labels here and in the copy (ScaleTraceAPI), whose baseline is 20 pixels higher.
+        vmult = (Int(0.848 * PictureBox1.Height) - 45) / 100
         NLabPeaks = 0
         GPlot()
         PictureBox1.Image = MyBit

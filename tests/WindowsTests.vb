@@ -19,13 +19,15 @@ Public Class PicturesTablesAndWindows
         Answer("Open", Path.Combine(Dir, "Examples", "Isophorone Oxide.txt")) : Click(F.Form1.Button13)
     End Sub
 
-    ' A metafile's records: "27 x y" MoveToEx, "54 x y" LineTo, "text ..." ExtTextOutW, or the type.
-    Shared Function Emf(name As String) As List(Of String)
+    ' A metafile's records: "27 x y" MoveToEx, "54 x y" LineTo, "text ..." ExtTextOutW, or the type;
+    ' the points of the three go to pts.
+    Shared Function Emf(name As String, Optional pts As List(Of Point) = Nothing) As List(Of String)
         name = name.Replace("\"c, "/"c)
         Using m As New Imaging.Metafile(name) : Assert.True(m.Width > 0) : End Using
         Dim b = File.ReadAllBytes(name), r As New List(Of String), p = 0
         Do While p + 8 <= b.Length
             Dim t = BitConverter.ToInt32(b, p), at = Function(o As Integer) BitConverter.ToInt32(b, p + o)
+            If t = 27 Or t = 54 Or t = 84 Then pts?.Add(If(t = 84, New Point(at(36), at(40)), New Point(at(8), at(12))))
             r.Add(If(t = 27 Or t = 54, t & " " & at(8) & " " & at(12),
                   If(t = 84, "text " & Text.Encoding.Unicode.GetString(b, p + at(48), 2 * at(44)), CStr(t))))
             p += Math.Max(at(4), 8)
@@ -41,7 +43,8 @@ Public Class PicturesTablesAndWindows
                For k = 0 To 3
                    File.Delete(FilNam.Replace("\"c, "/"c))
                    Click(items(k))
-                   Dim recs = Emf(FilNam), named = k < 2
+                   Dim pts As New List(Of Point), recs = Emf(FilNam, pts), named = k < 2
+                   Assert.All(pts, Sub(pt) Assert.True(New Rectangle(Point.Empty, F.Form7.PictureBox1.ClientSize).Contains(pt), pt.ToString())) ' issue #11
                    Assert.Contains("54 " & (Fin * hmult + 10 + DH) & " " & BSL, recs) ' m/z axis
                    Assert.Contains("54 40 " & (Math.Round(BSL - GYmax * vmult) - 10), recs) ' % axis
                    Assert.Contains("54 " & (DH + BBInic * hmult) & " " & (BSL + 8), recs) ' a tick every 10
