@@ -590,8 +590,11 @@ Partial Public Class Form7
         'IF THE LEFT CLICK IS PRESSED AND WE MOVE THE MOUSE
         'PICTUREBOX3, WHICH WORKS IN SHADOW OF PICTUREBOX2, IS MOVED
         If e.Button = MouseButtons.Left And MovPic = True Then
-            PictureBox3.Left = e.X - LeftPic
-            PictureBox3.Top = e.Y - TopPic
+            ' The pointer is read relative to PictureBox2, since Mono gives the events of the
+            ' hidden PictureBox2 relative to the window under the pointer.
+            Dim P As Point = PictureBox2.PointToClient(MousePosition)
+            PictureBox3.Left = P.X - LeftPic
+            PictureBox3.Top = P.Y - TopPic
         ElseIf Label1.Visible Then
             Dim PPXmauxLong As Single
             ' e.X is relative to PictureBox2, so its Left is added to get a Panel1 position for
@@ -620,8 +623,9 @@ Partial Public Class Form7
             ' Uses the same offset as MouseMove, so PictureBox2 lands where PictureBox3 was last
             ' shown. PictureBox2_LocationChanged then moves PictureBox3 onto it.
             MovPic = False
-            PictureBox2.Left = e.X - LeftPic
-            PictureBox2.Top = e.Y - TopPic
+            Dim P As Point = PictureBox2.PointToClient(MousePosition)
+            PictureBox2.Left = P.X - LeftPic
+            PictureBox2.Top = P.Y - TopPic
             PictureBox2.Visible = True
             PictureBox3.Visible = False
         End If

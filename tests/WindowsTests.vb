@@ -102,13 +102,18 @@ Public Class PicturesTablesAndWindows
         UI(Sub()
                Example()
                Dim pic = F.Form7.PictureBox2, at = pic.Location, moved = at + New Size(30, 20)
+               Cursor.Position = pic.PointToScreen(New Point(10, 10))
                Raise(pic, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
                Assert.True(F.Form7.PictureBox3.Visible)
-               Dim up = New MouseEventArgs(MouseButtons.Left, 1, 40, 30, 0)
+               Cursor.Position = pic.PointToScreen(New Point(40, 30))
+               Dim up = New MouseEventArgs(MouseButtons.Left, 1, 219, 65, 0) ' relative to another window, as Mono gives them (#12)
                Raise(pic, "OnMouseMove", up)
                Assert.Equal(moved, F.Form7.PictureBox3.Location)
                Raise(pic, "OnMouseUp", up)
                Assert.True(pic.Location = moved And pic.Visible And Not F.Form7.PictureBox3.Visible)
+               Raise(pic, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)) ' a click without moving
+               Raise(pic, "OnMouseUp", up)
+               Assert.Equal(moved, pic.Location)
                pic.Location = at
                For Each percent In {50, 200}
                    Answer("OK", CStr(percent)) : Click(F.Form7.ResizeFormulaToolStripMenuItem)
