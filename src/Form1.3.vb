@@ -124,6 +124,7 @@ Partial Public Class Form1
         Form5a.Show()
         Application.DoEvents()
         IsotPeaks()
+        DataGridView2.AutoResizeColumns()
     End Sub
 
     Private Sub RichTextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RichTextBox1.TextChanged

@@ -198,10 +198,15 @@ Public Class Form3
                 DG2.Rows(j - 1).Cells(k).Value = ListBoxA(k).Items(j - 1)
             Next j
         Next k
+        DG1.AutoResizeColumns() : DG2.AutoResizeColumns()
 
         ' Widens the divider after each fragment column so each child/fragment pair stands apart.
+        ' The divider lies inside the column's width, so the column keeps at least the width of
+        ' its content (sized just above) and the divider.
         For j = 1 To 2 * ParentIndex - 1 Step 2
             With DG2.Columns(j)
+                .MinimumWidth = .Width + 20
+                .Width = .MinimumWidth
                 .DividerWidth = 20
             End With
         Next j

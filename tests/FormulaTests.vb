@@ -53,6 +53,7 @@ Public Class FormulaTests
                       Assert.Equal("C9H14O2", rows(0).Cells(0).Value)
                       Assert.Equal("[C9H14O2]+·", rows(0).Cells(1).Value)
                       Assert.StartsWith(Format(154.0994, "0.0000"), CStr(rows(0).Cells(2).Value))
+                      AssertReadable(F.Form1.DataGridView2)
                       Assert.NotNull(F.Form5a.PictureBox1.Image)
                   End Sub)
     End Sub

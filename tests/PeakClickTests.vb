@@ -46,6 +46,7 @@ Public Class PeakClickTests
                Assert.Contains("Mass = 154.15", g1.Columns(0).HeaderText)
                Assert.Contains("[C9H14O2]+·", g1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
                Assert.Equal(50, g2.ColumnCount)
+               AssertReadable(g1) : AssertReadable(g2)
                Dim col = g2.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText.EndsWith("Mass = 139.15")).Index
                Assert.Equal(0, col) ' the next lighter peak comes first
                Dim child = Cell(col, "[C8H11O2]+"), frag = Cell(col + 1, "CH3·"), other = Cell(col, "[C9H15O]+")

@@ -102,6 +102,22 @@ Friend Module ProgramHarness
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Fails when a text cell or a column header of g would not show its whole text under Mono,
+    ''' which draws a cell's lines only when they fit in its height less 5 px of borders and
+    ''' padding, and cuts the text with "..." when it is wider than the column less its divider.
+    ''' </summary>
+    Public Sub AssertReadable(g As DataGridView)
+        Dim texts = g.Columns.Cast(Of DataGridViewColumn).Select(Function(c) (Cell:=CType(c.HeaderCell, DataGridViewCell), Text:=c.HeaderText, Height:=g.ColumnHeadersHeight)).Concat(
+            g.Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Where(Function(c) TypeOf c.Value Is String).
+                Select(Function(c) (Cell:=c, Text:=CStr(c.Value), Height:=c.OwningRow.Height)))
+        For Each t In texts
+            Dim need = TextRenderer.MeasureText(t.Text, t.Cell.InheritedStyle.Font), col = g.Columns(t.Cell.ColumnIndex)
+            Assert.True(t.Height - 5 >= need.Height AndAlso col.Width - col.DividerWidth >= need.Width,
+                        g.Name & " " & t.Text & ": " & need.ToString() & " in " & col.Width - col.DividerWidth & " x " & t.Height - 5)
+        Next
+    End Sub
+
     Private Function Field(o As Object, name As String) As Object
         Dim t = o?.GetType()
         Do While t IsNot Nothing

@@ -41,11 +41,13 @@ Public Class SearchTests
                        Precision(0)
                        Dim ions = Found154.Select(Function(x) "[" & x & "]+·").ToList()
                        Assert.Equal(ions, Search(154.15))
+                       AssertReadable(F.Form1.DataGridView3)
                        Assert.Equal(ions, F.Form4.CheckedListBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)))
                        Click(F.Form1.RadioButton18) ' with isotope peaks
                        Search(154.15)
                        Click(F.Form1.RadioButton17)
                        Assert.Equal(Found154, F.Form1.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                       AssertReadable(F.Form1.DataGridView2)
                    End Sub)
     End Sub
 
