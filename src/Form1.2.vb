@@ -66,9 +66,10 @@ Partial Public Class Form1
             My.Computer.FileSystem.CopyFile(DirName + "\" + NameOfSpecSubs + ".emf", FilNamOrig, overwrite:=True)
             My.Computer.FileSystem.CopyFile(DirName + "\" + NameOfSpecSubs + ".emf", FilNamCopy, overwrite:=True)
             My.Computer.FileSystem.CopyFile(DirName + "\" + NameOfSpecSubs + ".emf", FilNamPic, overwrite:=True)
-            Dim fs As New FileStream(FilNamPic, FileMode.Open)
+            ' The image reads its stream for as long as it lives, so it gets the file's bytes in
+            ' memory and the file is never left open.
+            Dim fs As New MemoryStream(File.ReadAllBytes(FilNamPic))
             Dim dibImage As Image = Image.FromStream(fs)
-            fs.Close()
             Form7.PictureBox2.Image = dibImage
             Form7.PictureBox3.Image = dibImage
             ' Form7 has not loaded yet, so its AutoSize may not have sized the box: the picture's own
@@ -400,9 +401,10 @@ Partial Public Class Form1
             My.Computer.FileSystem.CopyFile(DirName + "\" + NameOfSpecSubs + ".emf", FilNamOrig, overwrite:=True)
             My.Computer.FileSystem.CopyFile(DirName + "\" + NameOfSpecSubs + ".emf", FilNamCopy, overwrite:=True)
             My.Computer.FileSystem.CopyFile(DirName + "\" + NameOfSpecSubs + ".emf", FilNamPic, overwrite:=True)
-            Dim fs As New FileStream(FilNamPic, FileMode.Open)
+            ' The image reads its stream for as long as it lives, so it gets the file's bytes in
+            ' memory and the file is never left open.
+            Dim fs As New MemoryStream(File.ReadAllBytes(FilNamPic))
             Dim dibImage As Image = Image.FromStream(fs)
-            fs.Close()
             Form7.PictureBox2.Image = dibImage
             Form7.PictureBox3.Image = dibImage
             Form11.RichTextBox1.LoadFile(DirName + "\" + NameOfSpecSubs + ".rtf")

@@ -63,6 +63,7 @@ Partial Public Class Form1
                 X += Int(G.MeasureString(NumbElF(J), FSmall).Width) - 4
             End If
         Next
+        G.Dispose() : FNum.Dispose() : FSmall.Dispose()
         PictureBox1.Image = BitF
         PictureBox1.Refresh()
     End Sub
@@ -97,7 +98,7 @@ Partial Public Class Form1
             ' reset the offset to 0.
             RichTextBox1.SelectionCharOffset = -5
             e.Handled = False
-        ElseIf e.KeyChar Like "[A-z]" Then
+        ElseIf e.KeyChar Like "[A-Za-z]" Then
             RichTextBox1.SelectionFont = hFontLetra
             RichTextBox1.SelectionCharOffset = 0
             e.Handled = False
@@ -135,7 +136,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DataGridView2_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellDoubleClick
-        If e.ColumnIndex <> 1 Then Exit Sub
+        ' A header (row -1) holds no formula.
+        If e.ColumnIndex <> 1 Or e.RowIndex < 0 Then Exit Sub
         If IsNothing(DataGridView2.Item(0, e.RowIndex).Value) = False Then
             ' The tab must be selected and RichTextBox1 focused before SendKeys runs, or the
             ' keystrokes land in another control.
@@ -322,6 +324,12 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ' The mass is checked before the wait form shows, since CDbl below throws on any text
+        ' that is not a number.
+        If Not IsNumeric(RichTextBox2.Text) Then
+            MsgBox("The mass must be a number." + vbNewLine + "Please correct.", MsgBoxStyle.Exclamation, "Ops...")
+            Exit Sub
+        End If
         ' DoEvents lets the wait cursor and FormWait paint before the search below blocks the UI
         ' thread.
         Cursor.Current = Cursors.WaitCursor
@@ -330,7 +338,6 @@ Partial Public Class Form1
         StopCalculation = False
         FromMolW = True
         FromForm3 = False
-        ' RichTextBox2 must hold a number; CDbl throws otherwise.
         PMol = CDbl(RichTextBox2.Text)
         If CalcIsotPeaks Then
             DataGridView2.Visible = True : Label22.Visible = True
@@ -376,9 +383,8 @@ Partial Public Class Form1
         Form4.RichTextBox2.Text = ""
         Dim J As Short
         For J = 0 To DataGridView2.Rows.Count - 1
-            ' The Nothing check comes first so unset cells are skipped, but And does not
-            ' short-circuit.
-            If IsNothing(DataGridView2.Rows(J).Cells(0).Value) = False And DataGridView2.Rows(J).Cells(0).Value = True Then
+            ' Column 0 holds the formulas as text; unset cells are skipped.
+            If IsNothing(DataGridView2.Rows(J).Cells(0).Value) = False Then
                 Form4.RichTextBox2.Text = Form4.RichTextBox2.Text & CStr(J) & vbTab & DataGridView2.Rows(J).Cells(0).Value & vbCrLf
             End If
         Next
@@ -426,31 +432,38 @@ Partial Public Class Form1
             Dim FileName As String = SaveFileDialog1.FileName
             Dim NRow As Short = DataGridView1.Rows.Count - 1
             ' The trailing row is left out when its first cell is 0 or empty, because Nothing
-            ' compares equal to 0.
-            If DataGridView1.Rows(NRow).Cells(0).Value = 0 Then NRow -= 1
+            ' compares equal to 0. An empty grid has no such row and saves an empty file.
+            If NRow >= 0 AndAlso DataGridView1.Rows(NRow).Cells(0).Value = 0 Then NRow -= 1
             Dim J As Short
             Dim h, i As Double
             ' File number 1 is opened in Output mode, which replaces any existing file of that
             ' name.
             FileOpen(1, FileName, OpenMode.Output)
-            For J = 0 To NRow
-                h = DataGridView1.Rows(J).Cells(1).Value
-                i = DataGridView1.Rows(J).Cells(2).Value
-                ' Each exported line is a tab, the mass, a tab, the intensity and CRLF. Column 0
-                ' is not written.
-                Dim ss As Object = vbTab & CStr(h) & vbTab & CStr(i) & vbCrLf
-                ' CStr follows the current culture, so a comma decimal separator becomes a period,
-                ' e.g. "12,5" becomes "12.5". A value with thousands separators would also have
-                ' its commas replaced.
-                ss = Replace(ss, ",", ".")
-                Print(1, ss)
-            Next
-            FileClose(1)
+            ' A cell that is not a number stops the export with a message, and file number 1 is
+            ' closed either way, so later saves can open it again.
+            Try
+                For J = 0 To NRow
+                    h = DataGridView1.Rows(J).Cells(1).Value
+                    i = DataGridView1.Rows(J).Cells(2).Value
+                    ' Each exported line is a tab, the mass, a tab, the intensity and CRLF. Column 0
+                    ' is not written.
+                    Dim ss As Object = vbTab & CStr(h) & vbTab & CStr(i) & vbCrLf
+                    ' CStr follows the current culture, so a comma decimal separator becomes a period,
+                    ' e.g. "12,5" becomes "12.5". A value with thousands separators would also have
+                    ' its commas replaced.
+                    ss = Replace(ss, ",", ".")
+                    Print(1, ss)
+                Next
+            Catch Err6 As Exception
+                MsgBox(Err6.Message)
+            Finally
+                FileClose(1)
+            End Try
         End If
     End Sub
 
     Private Sub DataGridView2_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
-        If e.ColumnIndex <> 1 Then Exit Sub
+        If e.ColumnIndex <> 1 Or e.RowIndex < 0 Then Exit Sub
         If IsNothing(DataGridView2.Item(0, e.RowIndex).Value) = False Then
             TabControl1.SelectTab(2) : RichTextBox1.Focus() : RichTextBox1.Text = ""
             Dim S As String

@@ -81,8 +81,9 @@ Public Class Form10
                     MainIsotAbund(v) = IsotAbund(v, 1)
                 ElseIf NIsot(v) > 1 Then
                     ' Takes the first isotope with the highest abundance; for 0.9 and 0.1 it picks
-                    ' isotope 1.
+                    ' isotope 1, and so it does when no isotope has an abundance.
                     s = 0.0
+                    i = 1
                     For im As Integer = 1 To NIsot(v)
                         If IsotAbund(v, im) > s Then
                             s = IsotAbund(v, im)

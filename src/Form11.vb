@@ -22,6 +22,7 @@ Public Class Form11
         SaveFileDialog1.FileName = DirName & "\" & NameOfSpecSubs & ".rtf"
         ' RichNoOleObjs writes RTF with spaces in place of embedded OLE objects.
         If (SaveFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK And SaveFileDialog1.FileName.Length > 0) Then RichTextBox1.SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.RichNoOleObjs)
+        SaveFileDialog1.Dispose()
     End Sub
 
     Private Sub Form11_Load(sender As Object, e As EventArgs) Handles MyBase.Load

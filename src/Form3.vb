@@ -118,7 +118,14 @@ Public Class Form3
         Next l
 
         ' One hidden list per DG2 column, indexed like the columns: even for a child peak, odd for
-        ' its fragment.
+        ' its fragment. The lists of the previous fill are disposed, which takes them out of the
+        ' form's controls.
+        If ListBoxA IsNot Nothing Then
+            For l = 0 To ListBoxA.Length - 1
+                ListBoxA(l).Dispose()
+                ListBoxClean(l).Dispose()
+            Next l
+        End If
         ReDim ListBoxA(2 * ParentIndex - 1)         'Small listboxes, 0 to 2 * ParentIndex - 1,...
         For l = 0 To 2 * ParentIndex - 1            '... 2 for each X
             ListBoxA(l) = New ListBox               'Instanciate

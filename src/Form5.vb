@@ -108,6 +108,7 @@ Public Class Form5
                 GrWhite.DrawString(CStr(IsotMassNumb(Index, I)), ftLb, Brushes.White, (OffSet1W + MaWidth) - Ti11, IsoTotHeight - 18)
             Next I
         End If
+        GrWhite.Dispose() : pnBl.Dispose() : ftLb.Dispose() : ftLbEl.Dispose() : ftLbEl2.Dispose()
         PictureBox1.Image = MyBitGA
         PictureBox1.Refresh()
     End Sub

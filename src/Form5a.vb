@@ -71,6 +71,7 @@ Public Class Form5a
             End If
             MyGraph.DrawString(CInt(f), ArialBox8, Brushes.White, z + W1 - a, vector - 18)
         Next i
+        MyGraph.Dispose() : RedPen.Dispose() : ArialBox8.Dispose() : ArialBox.Dispose() : ArialBox10.Dispose()
         PictureBox1.Image = MyBitGF 'MyBitGF has only one bitmap, therteby all graph is drawn above same bit
         PictureBox1.Refresh()
     End Sub

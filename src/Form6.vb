@@ -552,6 +552,7 @@ Public Class Form6
                 End If
             Next i
         End If
+        X1.Dispose() : MyPen.Dispose() : PenV.Dispose() : FontElemSimb.Dispose() : FreeFont.Dispose() : FontNormal.Dispose()
         PictureBox1.Image = MyBitGA6 ' gerar a Imagem no PictureBox1
         PictureBox1.Refresh()
     End Sub

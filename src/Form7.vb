@@ -175,6 +175,7 @@ Partial Public Class Form7
                 LabelPeaksSimp()
             End If
         End If
+        MyGraphics.Dispose() : MyPen.Dispose() : BTSFont.Dispose()
 
     End Sub
 
@@ -279,8 +280,9 @@ Partial Public Class Form7
             BBInic += a
         Loop
         BBInicNum = BBInic
+        ' Period 5 numbers every 20: from a multiple of 10 the next multiple of 20 is 10 further.
         If HE = 1 Then
-            If BBInicNum / 20 <> Int(BBInicNum / 20) Then BBInicNum += a
+            If BBInicNum / 20 <> Int(BBInicNum / 20) Then BBInicNum += 10
         End If
 
         ' Recreated because PictureBox1.Width has just changed. GPlot and the label methods draw
@@ -296,6 +298,7 @@ Partial Public Class Form7
 
         ' With no peaks the bitmap stays plain white, without axes.
         If NPeaks = 0 Then
+            MyGraphics.Dispose() : MyPen.Dispose() : BSF.Dispose() : FSF.Dispose() : BSERSF.Dispose()
             Exit Sub
         End If
 
@@ -366,6 +369,7 @@ Partial Public Class Form7
         MyGraphics.DrawString("m/z", FSF, Brushes.Black, LV - 15, BSL + 5)
         ''Show The Name Of The Substance On the Top Left
         MyGraphics.DrawString(NameOfSpecSubs, BSERSF, Brushes.Black, 10, 10)
+        MyGraphics.Dispose() : MyPen.Dispose() : BSF.Dispose() : FSF.Dispose() : BSERSF.Dispose()
 
     End Sub
 
@@ -435,6 +439,7 @@ Partial Public Class Form7
         XChar = CShort(DH + Math.Round(GX(Imax) * hmult - Corr, 0))
         YChar = CShort(Math.Round(BSL - GY(Imax) * vmult - 15, 0))
         MyGraphics.DrawString(XReal, MyFont, Brushes.Black, XChar, YChar)
+        MyGraphics.Dispose() : MyFont.Dispose()
 
     End Sub
 
@@ -462,6 +467,7 @@ Partial Public Class Form7
             YChar = CShort(Math.Round(BSL - LabPeakY(i) * vmult - 15, 0))
             MyGraphics.DrawString(XReal, MyFont, Brushes.Black, XChar, YChar)
         Next
+        MyGraphics.Dispose() : MyFont.Dispose()
 
     End Sub
 
@@ -495,6 +501,7 @@ Partial Public Class Form7
             YChar = CShort(Math.Round(BSL - GY(i) * vmult - 15, 0))
             MyGraphics.DrawString(XReal, MyFont, Brushes.Black, XChar, YChar)
         Next
+        MyGraphics.Dispose() : MyFont.Dispose()
 
     End Sub
 

@@ -92,7 +92,7 @@ Public Class FormColors
         Dim H43 As Single
         Dim var_R, var_G, var_B As Single
         Dim R, G, B, i As Short
-        Dim var_H As Single = H
+        Dim var_H As Single = H Mod 360
         Dim var_S As Single = S / 100
         Dim var_L As Single = L / 100
 
@@ -133,7 +133,7 @@ Public Class FormColors
         Dim V1, V2, V3 As Single
         Dim H43 As Single
         Dim var_R, var_G, var_B As Single
-        Dim var_H As Single = H
+        Dim var_H As Single = H Mod 360
         Dim var_S As Single = S / 100
         Dim var_L As Single = L / 100
 
@@ -142,8 +142,8 @@ Public Class FormColors
 
 
         ' Int rounds down, so i is the 60-degree sector and H43 is the fraction through it, from 0
-        ' up to just below 1. S and L are percentages. Only H from 0 to 359 gives an i from 0 to
-        ' 5. Any other H matches no branch and leaves all channels at 0.
+        ' up to just below 1. S and L are percentages. H is an angle taken modulo 360 above, so i
+        ' runs from 0 to 5 for any H from 0 up.
         i = Int(var_H / 60)
 
         H43 = var_H / 60 - i
@@ -158,9 +158,11 @@ Public Class FormColors
         If i = 4 Then var_R = V3 : var_G = V1 : var_B = var_L
         If i = 5 Then var_R = var_L : var_G = V1 : var_B = V2
 
-        R = Math.Round(255 * var_R, 0)
-        G = Math.Round(255 * var_G, 0)
-        B = Math.Round(255 * var_B, 0)
+        ' An L above 100 gives channels above 255; each is held at 255 so that it stays in its
+        ' own byte.
+        R = Math.Min(Math.Round(255 * var_R, 0), 255)
+        G = Math.Min(Math.Round(255 * var_G, 0), 255)
+        B = Math.Min(Math.Round(255 * var_B, 0), 255)
 
         ' Packs the channels as 0x00BBGGRR for ColorTranslator.FromWin32. For example, H=40,
         ' S=100, L=40 gives R=102, G=68, B=0, which packs to 17510.

@@ -390,7 +390,8 @@ FimTick:
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Clipboard.Clear()
-        Clipboard.SetDataObject(Form10.DataGridView1.GetClipboardContent())
+        Dim Data As DataObject = Form10.DataGridView1.GetClipboardContent()
+        If Data IsNot Nothing Then Clipboard.SetDataObject(Data)
 
     End Sub
 
@@ -465,8 +466,8 @@ FimTick:
         EmptyClipboard()
         hMem = SetClipboardData(CF_ENHMETAFILE, hMDC)
         bolDummy = CloseClipboard()
-        ' Both copy routines take an enhanced metafile handle and send it the same way.
-        DeleteObject(hMem)
+        ' Both copy routines take an enhanced metafile handle and send it the same way. Once set,
+        ' the handle belongs to the clipboard, which frees it.
     End Sub
     Sub CopyClip2(ByVal hMDC As IntPtr)
         ' Copy the picture to the clipboard.
@@ -477,7 +478,6 @@ FimTick:
         EmptyClipboard()
         hMem = SetClipboardData(CF_ENHMETAFILE, hMDC)
         bolDummy = CloseClipboard()
-        DeleteObject(hMem)
     End Sub
 
     Private Sub CopyMassSpectrumWithoutTheNameOfTheSubstanceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMassSpectrumWithoutTheNameOfTheSubstanceToolStripMenuItem.Click
@@ -535,8 +535,8 @@ FimTick:
     Private Sub ComboBox1_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
         Dim C As String
 
-        ' The font name is taken from the edit text and applied at size 12 to both Form3 grids.
-        C = ComboBox1.SelectedText
+        ' The chosen font name is applied at size 12 to both Form3 grids.
+        C = ComboBox1.SelectedItem
         FontFormula = New Font(C, 12)
         Form3.DataGridView1.DefaultCellStyle.Font = FontFormula
 
@@ -587,23 +587,27 @@ FimTick:
     Private Sub CopyMassSpectrumDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMassSpectrumDataToolStripMenuItem.Click
         Clipboard.Clear()
         ' Only selected cells are copied. With no selection GetClipboardContent returns Nothing,
-        ' which SetDataObject raises an exception for.
-        Clipboard.SetDataObject(Form1.DataGridView1.GetClipboardContent())
+        ' and the clipboard is left empty.
+        Dim Data As DataObject = Form1.DataGridView1.GetClipboardContent()
+        If Data IsNot Nothing Then Clipboard.SetDataObject(Data)
     End Sub
 
     Private Sub CopyTableOfMolecularIsotopePeaksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyTableOfMolecularIsotopePeaksToolStripMenuItem.Click
         Clipboard.Clear()
-        Clipboard.SetDataObject(Form1.DataGridView2.GetClipboardContent())
+        Dim Data As DataObject = Form1.DataGridView2.GetClipboardContent()
+        If Data IsNot Nothing Then Clipboard.SetDataObject(Data)
     End Sub
 
     Private Sub CopyTableOfParentPeakPossibleFormulasToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyTableOfParentPeakPossibleFormulasToolStripMenuItem.Click
         Clipboard.Clear()
-        Clipboard.SetDataObject(Form3.DataGridView1.GetClipboardContent())
+        Dim Data As DataObject = Form3.DataGridView1.GetClipboardContent()
+        If Data IsNot Nothing Then Clipboard.SetDataObject(Data)
     End Sub
 
     Private Sub CopyPossibleFormulasAndFragmentFormulasFromParentPeakForAllOtherPeaksToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyPossibleFormulasAndFragmentFormulasFromParentPeakForAllOtherPeaksToolStripMenuItem.Click
         Clipboard.Clear()
-        Clipboard.SetDataObject(Form3.DataGridView2.GetClipboardContent())
+        Dim Data As DataObject = Form3.DataGridView2.GetClipboardContent()
+        If Data IsNot Nothing Then Clipboard.SetDataObject(Data)
     End Sub
 
     Private Sub ElementsTableToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ElementsTableToolStripMenuItem1.Click

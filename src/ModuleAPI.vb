@@ -170,7 +170,7 @@ End If
 For j = BBInicNum To Fin Step 10 * NumScSt
     ' Numbers above 90 have three digits and are shifted further left to stay centred.
     b = 7 : If j > 90 Then b = 9
-        TextOut(HpDC, DH + j * hmult - b, BSL + 9, j, Len(Str(j)))
+        TextOut(HpDC, DH + j * hmult - b, BSL + 9, j, Len(CStr(j)))
 Next
 ' The vertical axis ends 10 units above the tallest peak.
 y2 = Math.Round(BSL - GYmax * vmult, 0) - 10
@@ -183,7 +183,7 @@ For j = 0 To 10
 Next
 For j = 0 To 10 Step 5
         y2 = BSL - 10 * j * vmult
-        TextOut(HpDC, LV - 18 - j, y2 - 6, j * 10, Len(Str(j * 10)))
+        TextOut(HpDC, LV - 18 - j, y2 - 6, j * 10, Len(CStr(j * 10)))
         MoveToEx(HpDC, LV, y2, 0)
         LineTo(HpDC, LV - 10, y2)
 Next
@@ -230,7 +230,7 @@ For i = 1 To NLabPeaks
     xi = DH + Math.Round(LabPeakX(i) * hmult - LabelSize, 0)
     ' Labels sit 15 units above the peak top.
     yi = Math.Round(BSL - LabPeakY(i) * vmult - 15, 0)
-    TextOut(HpDC, xi, yi, um, Len(Str(um)))
+    TextOut(HpDC, xi, yi, um, Len(CStr(um)))
 Next
 SelectObject(HpDC, hpc)
 DeleteObject(hFont)
@@ -305,11 +305,10 @@ Else
     MsgBox("NECA DE PITIBIRIBA")
 End If
 Dim lpemhCopy As Integer
-' CloseEnhMetaFile turns the recording DC into a metafile handle. That handle is deleted as soon
-' as CopyClip returns.
+' CloseEnhMetaFile turns the recording DC into a metafile handle. CopyClip hands that handle to
+' the clipboard, which owns it from then on.
 lpemhCopy = CloseEnhMetaFile(mhemf)
 MDIParent1.CopyClip(lpemhCopy)
-DeleteEnhMetaFile(lpemhCopy)
 ReleaseDC(0, hDC)
 Copiando = False
 End Sub
@@ -344,7 +343,6 @@ End If
 Dim lpemhCopy As Integer
 lpemhCopy = CloseEnhMetaFile(mhemf)
 MDIParent1.CopyClip2(lpemhCopy)
-DeleteEnhMetaFile(lpemhCopy)
 ReleaseDC(0, hDC)
 Copiando = False
 End Sub
@@ -461,10 +459,11 @@ DeleteObject(hFontMIso)
 DeleteObject(hFontNum)
 DeleteObject(hFontLabel1)
 SetTextColor(HpDC, xtext) 'back to the old color
+g.Dispose() : FontF.Dispose()
 End Sub
 
 Public Sub PasteFormulaPicture()
-Dim FormulaStream As IO.FileStream
+Dim FormulaStream As IO.MemoryStream
 Dim lpemhMeta, lpemhMOrig As IntPtr
 Dim hDCref2, hemf As IntPtr
 Dim resultPE As Integer
@@ -509,7 +508,7 @@ If hemf <> 0 Then
     'Set the scale so that the drawing is proportional to the bounding rectangle.
     'Set the first extent to the overall metafile dimensions.
     SetWindowExtEx(hemf, Convert.ToInt32(rectAreaClip.RightR - rectAreaClip.LeftR), Convert.ToInt32(rectAreaClip.BottomR - rectAreaClip.TopR), 0)
-    SetViewportExtEx(hemf, Mylpemh.rclBounds.RightR + Mylpemh.rclBounds.LeftR, Mylpemh.rclBounds.BottomR + Mylpemh.rclBounds.TopR, 0)
+    SetViewportExtEx(hemf, Mylpemh.rclBounds.RightR - Mylpemh.rclBounds.LeftR, Mylpemh.rclBounds.BottomR - Mylpemh.rclBounds.TopR, 0)
     resultPE = PlayEnhMetaFile(hemf, lpemhMeta, rectAreaClip)
 Else
     MsgBox("NECA DE PITIBIRIBA")
@@ -525,10 +524,11 @@ End If
 ' display. Both are overwritten on every paste.
 My.Computer.FileSystem.CopyFile(FilNamOrig, FilNamCopy, True)
 My.Computer.FileSystem.CopyFile(FilNamOrig, FilNamPic, True)
-FormulaStream = New IO.FileStream(FilNamPic, IO.FileMode.Open)
+' The image reads its stream for as long as it lives, so it gets the file's bytes in memory and
+' the file stays free for the next paste.
+FormulaStream = New IO.MemoryStream(IO.File.ReadAllBytes(FilNamPic))
 Dim NewBitFP As System.Drawing.Image
 NewBitFP = System.Drawing.Image.FromStream(FormulaStream)
-FormulaStream.Close()
 Form7.PictureBox2.Image = NewBitFP
 Form7.PictureBox3.Image = NewBitFP
 ' These record the size that AutoSize gave to the pasted picture.

@@ -55,6 +55,9 @@ Public Class FormulaTests
                       Assert.StartsWith(Format(154.0994, "0.0000"), CStr(rows(0).Cells(2).Value))
                       AssertReadable(F.Form1.DataGridView2)
                       Assert.NotNull(F.Form5a.PictureBox1.Image)
+                      Click(F.Form1.Button12) ' lists the table's formulas in Form4
+                      Assert.Equal("0" & vbTab & "C9H14O2", F.Form4.RichTextBox2.Text.Trim())
+                      F.Form4.Hide()
                   End Sub)
     End Sub
 

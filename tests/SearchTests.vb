@@ -48,6 +48,10 @@ Public Class SearchTests
                        Click(F.Form1.RadioButton17)
                        Assert.Equal(Found154, F.Form1.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
                        AssertReadable(F.Form1.DataGridView2)
+                       F.Form1.RichTextBox2.Text = "" ' no mass: a message, no search
+                       Answer("OK") : Click(F.Form1.Button1)
+                       Assert.Contains("The mass must be a number", Assert.Single(Messages))
+                       Assert.False(F.FormWait.Visible)
                    End Sub)
     End Sub
 

@@ -93,6 +93,8 @@ Public Class PicturesTablesAndWindows
                    Clipboard.SetText("nothing")
                    Click(c.Item2)
                    Assert.Contains(c.Item4, Clipboard.GetText())
+                   g.ClearSelection() : Click(c.Item2) ' nothing selected: nothing copied
+                   Assert.False(Clipboard.ContainsText())
                    If filled Then g.Rows.Clear()
                Next
            End Sub)
@@ -167,6 +169,13 @@ Public Class PicturesTablesAndWindows
                    Answer("OK") : Click(m.ToolStripButton2)
                    Assert.Equal(changed, File.ReadAllBytes(ini)) ' the layout MDIParent1_Load reads
                    cell.Value = "Hydrogen2"
+                   Dim k = F.Form10.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "19").Index
+                   Dim abund = Enumerable.Range(k, 3).Select(Function(r) F.Form10.DataGridView1(11, r).Value).ToList()
+                   For r = k To k + 2 : F.Form10.DataGridView1(11, r).Value = "0" : Next ' K without abundances
+                   F.Form10.LoadElementsData()
+                   Assert.Equal(39, MainIsotMassNumb(19)) ' its first isotope, not Ar's third
+                   For r = k To k + 2 : F.Form10.DataGridView1(11, r).Value = abund(r - k) : Next
+                   F.Form10.LoadElementsData()
                    Click(m.ToolStripButton1) ' exit without saving
                    Assert.True(Not F.Form10.Visible And Not m.ToolStrip2.Visible And m.DomainUpDown1.Visible)
                    Assert.Equal(changed, File.ReadAllBytes(ini))
@@ -234,6 +243,8 @@ Public Class PicturesTablesAndWindows
                Dim g = F.FormColors.DataGridView1
                Assert.Equal({12, 5}, {g.RowCount, g.ColumnCount})
                Assert.Equal(17510, CInt(g(0, 1).Value)) ' row 2, column 1: H 40, S 100, L 40
+               Assert.Equal(g(0, 0).Value, g(0, 9).Value) ' H 360 is H 0
+               Assert.Equal(Color.FromArgb(255, 204, 0), ColorTranslator.FromWin32(CInt(g(4, 1).Value))) ' L 120: R held at 255
                g.CurrentCell = g(0, 1)
                Raise(g, "OnCellContentClick", New DataGridViewCellEventArgs(0, 1))
                Assert.Equal(ColorTranslator.FromWin32(17510), g(4, 9).Style.BackColor)

@@ -326,11 +326,22 @@ API int32_t SetRect(RECT *r, int32_t x1, int32_t y1, int32_t x2, int32_t y2)
     return 1;
 }
 
+API int32_t DeleteEnhMetaFile(int32_t hemf);
+/* As on Windows, the clipboard owns the metafile that SetClipboardData is given and frees it when
+   it is emptied or given another. */
+static int32_t clip_emf;
 API int32_t OpenClipboard(intptr_t hwnd) { (void)hwnd; return 1; }
 API int32_t CloseClipboard(void) { return 1; }
-API int32_t EmptyClipboard(void) { return 1; }
-API intptr_t SetClipboardData(int32_t wFormat, intptr_t hMem) { (void)wFormat; return hMem; }
-/* Nothing here ever puts a metafile on the clipboard. */
+API int32_t EmptyClipboard(void) { DeleteEnhMetaFile(clip_emf); clip_emf = 0; return 1; }
+API intptr_t SetClipboardData(int32_t wFormat, intptr_t hMem)
+{
+    (void)wFormat;
+    if (clip_emf != (int32_t)hMem)
+        DeleteEnhMetaFile(clip_emf);
+    clip_emf = (int32_t)hMem;
+    return hMem;
+}
+/* The metafile held is never answered: the clipboard reads as empty of metafiles. */
 API int32_t IsClipboardFormatAvailable(int32_t wFormat) { (void)wFormat; return 0; }
 API int32_t GetClipboardData(int32_t wFormat) { (void)wFormat; return 0; }
 
