@@ -36,8 +36,8 @@ Public Class Form5a
         MyBitGF = New Bitmap(PictureBox1.Width, PictureBox1.Height)
         Dim MyGraph As Graphics = Graphics.FromImage(MyBitGF)
         MyGraph.Clear(Color.FromArgb(75, 0, 130))
-        Dim RedPen As New Pen(Color.White, 1)
-        Dim ArialBox8 As New Font("Arial", 9, FontStyle.Regular)
+        Dim WhitePen As New Pen(Color.White, 1)
+        Dim ArialBox9 As New Font("Arial", 9, FontStyle.Regular)
         Dim ArialBox As New Font("Arial", 14)
         Dim ArialBox10 As New Font("Arial", 10)
         MyGraph.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -51,7 +51,7 @@ Public Class Form5a
             End If
         Next i
         MyGraph.DrawString(CargaRad, ArialBox10, Brushes.White, W, -2) 'adding charge as a superscript
-        MyGraph.DrawLine(RedPen, x, h, PictureBox1.Width - y, h)    'horizontal line
+        MyGraph.DrawLine(WhitePen, x, h, PictureBox1.Width - y, h)    'horizontal line
         Dim inten As Double = 200 'max intensity in graph=200 pixels
         Dim W1 As Short
         Dim f As Short
@@ -59,7 +59,7 @@ Public Class Form5a
             W1 = ay * (MolWNovo(i) - MolWNovo(1))
             ' The baseline is at y=250, so a probability of 1 reaches y=50 and 0.5 reaches y=150.
             vector = Int(h - inten * ProbWNovo(i))   'vertical line
-            MyGraph.DrawLine(RedPen, z + W1, h, z + W1, vector)
+            MyGraph.DrawLine(WhitePen, z + W1, h, z + W1, vector)
             f = Round(MolWNovo(i))
             ' Shifts the mass label left by about half its width, based on how many digits it has.
             If f < 10 Then
@@ -69,9 +69,9 @@ Public Class Form5a
             Else
                 a = 12
             End If
-            MyGraph.DrawString(CInt(f), ArialBox8, Brushes.White, z + W1 - a, vector - 18)
+            MyGraph.DrawString(CInt(f), ArialBox9, Brushes.White, z + W1 - a, vector - 18)
         Next i
-        MyGraph.Dispose() : RedPen.Dispose() : ArialBox8.Dispose() : ArialBox.Dispose() : ArialBox10.Dispose()
+        MyGraph.Dispose() : WhitePen.Dispose() : ArialBox9.Dispose() : ArialBox.Dispose() : ArialBox10.Dispose()
         PictureBox1.Image = MyBitGF 'MyBitGF has only one bitmap, therteby all graph is drawn above same bit
         PictureBox1.Refresh()
     End Sub

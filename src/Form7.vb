@@ -603,15 +603,15 @@ Partial Public Class Form7
             PictureBox3.Left = P.X - LeftPic
             PictureBox3.Top = P.Y - TopPic
         ElseIf Label1.Visible Then
-            Dim PPXmauxLong As Single
+            Dim PicturePosX As Single
             ' e.X is relative to PictureBox2, so its Left is added to get a Panel1 position for
             ' the line. The scroll value is then added for the m/z, the reverse of
             ' PictureBox1_MouseMove.
             CurPosX = e.X + PictureBox2.Left
-            PPXmauxLong = CurPosX
-            If HScrollBar1.Visible Then PPXmauxLong += HScrollBar1.Value
+            PicturePosX = CurPosX
+            If HScrollBar1.Visible Then PicturePosX += HScrollBar1.Value
             Label1.Left = CurPosX
-            Label2.Text = "m/z = " & (PPXmauxLong - 1 - DH) / hmult
+            Label2.Text = "m/z = " & (PicturePosX - 1 - DH) / hmult
         End If
     End Sub
 

@@ -24,7 +24,7 @@ Public Class FormColors
         MyBase.WndProc(m)
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormColors_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         DG = DataGridView1
 

@@ -244,8 +244,8 @@ Dim Lpresult As Integer
 Dim status, status2 As Object
 Dim w1, h1 As Single
 Dim hDC As Integer = CInt(GetDC(0))
-Dim TYp, Tsx, Tsy, Hres, Vres, LogPx, LogPy As Integer
-Dim cttRectangle As RECT
+Dim FormulaLeft, Tsx, Tsy, Hres, Vres, LogPx, LogPy As Integer
+Dim FormulaRect As RECT
 
 Hres = GetDeviceCaps(hDC, 8) 'HORZRES
 Vres = GetDeviceCaps(hDC, 10) 'VERTRES
@@ -261,11 +261,11 @@ SetRect(rectAreaOrig, 0, 0, w1 * 2540, h1 * 2540)
 ' This is where the formula picture is replayed: PictureBox2's offset inside PictureBox1, inset by
 ' 10% of its width, and 80% of its width and height. With an offset of 300 and a width of 200, x
 ' runs from 319 to 479.
-TYp = Form7.PictureBox2.Left - Form7.PictureBox1.Left - 1 + 0.1 * Form7.PictureBox2.Width
-Dim TypF As Integer, tyvF As Integer
-tyvF = Form7.PictureBox2.Top - Form7.PictureBox1.Top - 1
-TypF = TYp + 0.8 * Form7.PictureBox2.Width
-SetRect(cttRectangle, TYp, tyvF, TypF, tyvF + 0.8 * Form7.PictureBox2.Height)
+FormulaLeft = Form7.PictureBox2.Left - Form7.PictureBox1.Left - 1 + 0.1 * Form7.PictureBox2.Width
+Dim FormulaRight As Integer, FormulaTop As Integer
+FormulaTop = Form7.PictureBox2.Top - Form7.PictureBox1.Top - 1
+FormulaRight = FormulaLeft + 0.8 * Form7.PictureBox2.Width
+SetRect(FormulaRect, FormulaLeft, FormulaTop, FormulaRight, FormulaTop + 0.8 * Form7.PictureBox2.Height)
 mhemf = CreateEnhMetaFile(hDC, FilNam, rectAreaOrig, 0)
 If mhemf <> 0 Then
     SetMapMode(mhemf, MM_ANISOTROPIC)
@@ -288,7 +288,7 @@ If mhemf <> 0 Then
 ' only when names are copied and a picture is shown.
 If CopyName = True And IsNothing(Form7.PictureBox2.Image) = False Then
     mvr = GetEnhMetaFile(FilNamCopy)
-    PlayEnhMetaFile(mhemf, mvr, cttRectangle)
+    PlayEnhMetaFile(mhemf, mvr, FormulaRect)
     Lpresult = DeleteEnhMetaFile(mvr)
     If Lpresult = 0 Then
         status = "The metafile could not be deleted."
