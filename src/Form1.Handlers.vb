@@ -171,7 +171,7 @@ Partial Public Class Form1
         Dim J As Short
         ' Always reads GroupBoxA(1) to GroupBoxA(7), so that array needs those indices filled.
         For J = 1 To 7
-            Form4.RichTextBox1.Text = Form4.RichTextBox1.Text & "Selected Element " & CStr(J) & "; Atomic Number: " & FindNumber(GroupBoxA(J).Text) & vbCrLf
+            Form4.RichTextBox1.Text = Form4.RichTextBox1.Text & "Selected Element " & J & "; Atomic Number: " & FindNumber(GroupBoxA(J).Text) & vbCrLf
         Next
     End Sub
 
@@ -385,7 +385,7 @@ Partial Public Class Form1
         For J = 0 To DataGridView2.Rows.Count - 1
             ' Column 0 holds the formulas as text; unset cells are skipped.
             If IsNothing(DataGridView2.Rows(J).Cells(0).Value) = False Then
-                Form4.RichTextBox2.Text = Form4.RichTextBox2.Text & CStr(J) & vbTab & DataGridView2.Rows(J).Cells(0).Value & vbCrLf
+                Form4.RichTextBox2.Text = Form4.RichTextBox2.Text & J & vbTab & DataGridView2.Rows(J).Cells(0).Value & vbCrLf
             End If
         Next
     End Sub

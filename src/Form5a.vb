@@ -43,11 +43,11 @@ Public Class Form5a
         MyGraph.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
         W = 2
         For i = 1 To NAtTotF
-            MyGraph.DrawString((SymbF(i)), ArialBox, Brushes.White, W, 2)
-            W = W + Int(MyGraph.MeasureString((SymbF(i)), ArialBox).Width) - 4
+            MyGraph.DrawString(SymbF(i), ArialBox, Brushes.White, W, 2)
+            W = W + Int(MyGraph.MeasureString(SymbF(i), ArialBox).Width) - 4
             If NumbElF(i) > 1 Then
-                MyGraph.DrawString((NumbElF(i)), ArialBox10, Brushes.White, W, 12)  'for subscripts
-                W = W + Int(MyGraph.MeasureString((NumbElF(i)), ArialBox10).Width) - 4
+                MyGraph.DrawString(NumbElF(i), ArialBox10, Brushes.White, W, 12)  'for subscripts
+                W = W + Int(MyGraph.MeasureString(NumbElF(i), ArialBox10).Width) - 4
             End If
         Next i
         MyGraph.DrawString(CargaRad, ArialBox10, Brushes.White, W, -2) 'adding charge as a superscript
@@ -69,7 +69,7 @@ Public Class Form5a
             Else
                 a = 12
             End If
-            MyGraph.DrawString(CInt(f), ArialBox9, Brushes.White, z + W1 - a, vector - 18)
+            MyGraph.DrawString(f, ArialBox9, Brushes.White, z + W1 - a, vector - 18)
         Next i
         MyGraph.Dispose() : WhitePen.Dispose() : ArialBox9.Dispose() : ArialBox.Dispose() : ArialBox10.Dispose()
         PictureBox1.Image = MyBitGF 'MyBitGF has only one bitmap, therteby all graph is drawn above same bit

@@ -512,15 +512,15 @@ Public Class Form6
         X1.DrawLine(MyPen, GrafOffset - 10, YOrigem, GrafOffset + 20 * RigthTab + 10, YOrigem)
         For i As Short = 0 To 20                                    '      | | | | |
             Buff = RigthTab * i                                     ' ! ! ! ! ! ! ! !
-            X1.DrawLine(MyPen, GrafOffset + CInt(Buff), YOrigem, GrafOffset + Buff, YOrigem + 2)
+            X1.DrawLine(MyPen, GrafOffset + Buff, YOrigem, GrafOffset + Buff, YOrigem + 2)
         Next i                                                      '      | . . | . .
         For i As Short = 0 To 21 Step 5
             Buff = RigthTab * i
-            X1.DrawLine(MyPen, GrafOffset + CInt(Buff), YOrigem, GrafOffset + Buff, YOrigem + 4)
+            X1.DrawLine(MyPen, GrafOffset + Buff, YOrigem, GrafOffset + Buff, YOrigem + 4)
         Next i
         For i As Short = 0 To 21 Step 10
             Buff = RigthTab * i          '      | , , | , ,
-            X1.DrawLine(MyPen, GrafOffset + CInt(Buff), YOrigem, GrafOffset + Buff, YOrigem + 6)
+            X1.DrawLine(MyPen, GrafOffset + Buff, YOrigem, GrafOffset + Buff, YOrigem + 6)
             ' Shifting the label left by 4, 6 or 9 pixels for one, two or three digits centres it
             ' under the tick.
             C1 = If(MenosDez + i < 10, 4, If(MenosDez + i > 9 And MenosDez + i < 100, 6, 9))

@@ -166,7 +166,7 @@ Partial Public Class Form7
             If NLabPeaks = 0 Then
 
                 'LABEL THE MAXIMUM PEAK INSIDE EACH "SCALE PART"
-                LoopLabel(CShort(1))
+                LoopLabel(1)
 
                 'LABEL THE BASE PEAK (MAXIMUM) JUST INSIDE THE SCALE TRACE
                 If GX(NPeaks) - LabPeakMass(NLabPeaks) > 8 Then LabelPeaks(NPeaks, NPeaks)
@@ -337,7 +337,7 @@ Partial Public Class Form7
         Next
 
         'DRAW NUMBERS OF THE PERIODS IN THE X AXE IN FRONT OF EVERY MAIN POINT
-        For i As Short = CShort(BBInicNum) To Fin Step 10 * NumScSt
+        For i As Short = BBInicNum To Fin Step 10 * NumScSt
             ' Moves the number left by about half its width.
             b = 7
             If i > 90 Then b = 9
@@ -460,7 +460,7 @@ Partial Public Class Form7
         MyGraphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
         For i As Short = 1 To NLabPeaks
-            XReal = CShort(LabPeakMass(i))
+            XReal = LabPeakMass(i)
             Corr = 9
             If XReal < 100 Then Corr = 7
             XChar = CShort(DH + Math.Round(LabPeakX(i) * hmult - Corr, 0))
@@ -699,7 +699,7 @@ Partial Public Class Form7
         PictureBox3.SizeMode = PictureBoxSizeMode.StretchImage
         ' Sizes come from FPOrigWidth and FPOrigHeight, not the current size, so entering 50 twice
         ' gives 50%, not 25%.
-        PictureBox2.Width = CInt((FPOrigWidth * resized_formula_picture / 100))
+        PictureBox2.Width = CInt(FPOrigWidth * resized_formula_picture / 100)
         PictureBox2.Height = CInt(FPOrigHeight * resized_formula_picture / 100)
     End Sub
 

@@ -135,12 +135,12 @@ Public Class MDIParent1
             Form10.DataGridView1.Rows.Add()
             For J = 0 To Form10.DataGridView1.ColumnCount - 1
                 StrDados = LineInput(1)
-                Form10.DataGridView1.Rows(CInt(I)).Cells(CInt(J)).Value = StrDados
+                Form10.DataGridView1.Rows(I).Cells(J).Value = StrDados
 
             Next J
             ' Only rows whose first cell is not empty get the AliceBlue background.
-            If Form10.DataGridView1.Rows(CInt(I)).Cells(0).Value <> "" Then
-                Form10.DataGridView1.Rows(CInt(I)).DefaultCellStyle.BackColor = System.Drawing.Color.AliceBlue
+            If Form10.DataGridView1.Rows(I).Cells(0).Value <> "" Then
+                Form10.DataGridView1.Rows(I).DefaultCellStyle.BackColor = System.Drawing.Color.AliceBlue
             End If
         Loop
 
@@ -374,7 +374,7 @@ FimTick:
             Dim StrDados
 
             For J = 0 To Form10.DataGridView1.ColumnCount - 1
-                StrDados = Form10.DataGridView1.Rows(CInt(I)).Cells(CInt(J)).Value
+                StrDados = Form10.DataGridView1.Rows(I).Cells(J).Value
                 StrDados = StrDados & vbCrLf
 
                 Print(1, StrDados)
@@ -509,7 +509,7 @@ FimTick:
         ' tolerance by 10; for example, index 3 gives 0.5 / 10^3 = 0.0005. Reordering the items
         ' means changing these cases too. An index of -1 matches no case and leaves PcReq
         ' unchanged.
-        Select Case CShort(DomainUpDown1.SelectedIndex)
+        Select Case DomainUpDown1.SelectedIndex
             Case 0 ' ± 0,5 amu
                 PcReq = 0.5
 

@@ -480,7 +480,7 @@ Form7.PictureBox3.SizeMode = PictureBoxSizeMode.AutoSize
 Form7.PictureBox2.Image = Nothing
 Form7.PictureBox3.Image = Nothing
 Application.DoEvents()
-lpemhMeta = CType(OpenClipboard(MDIParent1.Handle), IntPtr)
+OpenClipboard(MDIParent1.Handle)
 lpemhMOrig = CType(GetClipboardData(CF_ENHMETAFILE), IntPtr)
 '=========Create Metafile Object
 Try
@@ -501,13 +501,13 @@ CloseClipboard()
 ' keeps the original physical size.
 SetRect(rectAreaClip, Mylpemh.rclFrame.LeftR, Mylpemh.rclFrame.TopR, Mylpemh.rclFrame.RightR, Mylpemh.rclFrame.BottomR)
 'that contains a metafile with clipboard format "Enhanced Metafile" PasteFormulPicture reads the clipboard using API functions to get the lpenmmetafile
-hDCref2 = GetDC(CInt(0))
+hDCref2 = GetDC(0)
 hemf = CreateEnhMetaFile(hDCref2, FilNamOrig, rectAreaClip, 0)
 If hemf <> 0 Then
     SetMapMode(hemf, MM_ANISOTROPIC)
     'Set the scale so that the drawing is proportional to the bounding rectangle.
     'Set the first extent to the overall metafile dimensions.
-    SetWindowExtEx(hemf, Convert.ToInt32(rectAreaClip.RightR - rectAreaClip.LeftR), Convert.ToInt32(rectAreaClip.BottomR - rectAreaClip.TopR), 0)
+    SetWindowExtEx(hemf, rectAreaClip.RightR - rectAreaClip.LeftR, rectAreaClip.BottomR - rectAreaClip.TopR, 0)
     SetViewportExtEx(hemf, Mylpemh.rclBounds.RightR - Mylpemh.rclBounds.LeftR, Mylpemh.rclBounds.BottomR - Mylpemh.rclBounds.TopR, 0)
     resultPE = PlayEnhMetaFile(hemf, lpemhMeta, rectAreaClip)
 Else
