@@ -48,7 +48,6 @@ Partial Public Class Form1
         G.SmoothingMode = SmoothingMode.HighQuality
         ' Clearing to the tab page's colour makes the bitmap blend with its background.
         G.Clear(TabPage3.BackColor)
-        Dim SizeAt As SizeF
         Dim J As Short
         Dim X As Short = 2
         For J = 1 To NAtTotF

@@ -248,7 +248,6 @@ Partial Public Class Form1
 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
 
-        Dim Mud As Integer
         Select Case TabControl1.SelectedIndex
             Case 0
                 GroupBox10.Visible = True
@@ -386,7 +385,6 @@ Partial Public Class Form1
         Catch Err7 As Exception
             ' Closing file number 1 here frees it for the next FileOpen(1, ...) after a bad file.
             FileClose(1)
-            Dim PondeMensagem As String = "There is some problem with your file. Please check."
             MsgBox(Err7.Message)
             Exit Sub
         End Try
@@ -440,9 +438,6 @@ Partial Public Class Form1
         Dim Nc As Int16
         Nc = Len(ex)
 
-        Dim CODIG As Int16
-        CODIG = Nc
-
         ' These arrays are used from index 1 to Nc, one slot per character. Index 0 is never used.
         Dim LETRA(Nc) As String, TIPE(Nc) As String
         ReDim SymbF(Nc)
@@ -477,13 +472,13 @@ Partial Public Class Form1
         ' Each pass reads one symbol (an uppercase letter plus any lowercase letters) and its
         ' count. A repeated element such as "CH3CH3" gives separate entries, and they are not
         ' merged.
-        Do While k < CODIG
+        Do While k < Nc
             k = k + 1
             NAtTotF = NAtTotF + 1
             SymbF(NAtTotF) = LETRA(k)
             While True
                 ' A symbol that ends the text gets a count of 1, and parsing ends here.
-                If k >= CODIG Then
+                If k >= Nc Then
                     NumbElF(NAtTotF) = 1
                     GoTo FIM02
 

@@ -44,7 +44,7 @@ Public Class Form3
 
     Sub FillParentChildFragmentTable()        'Fills the tables of this form with data
 
-        Dim i, j, k, l, m, n, p, q, r, s, Kst, ColumnCount, NCol, NRow As Int16
+        Dim i, j, k, l, ColumnCount, NCol, NRow As Int16
         Dim DG1 As DataGridView = DataGridView1
         Dim DG2 As DataGridView = DataGridView2
 
@@ -230,7 +230,7 @@ Public Class Form3
     ''' </summary>
     Sub FillParentChildFragmentTable_Velha()        'Fills the tables of this form with data
 
-        Dim i, j, k, l, Kst, ColumnCount, NCol, NRow As Int16
+        Dim i, j, k, l, ColumnCount As Int16
 
         Dim DG1 As DataGridView = DataGridView1
         Dim DG2 As DataGridView = DataGridView2

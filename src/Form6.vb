@@ -475,9 +475,9 @@ Public Class Form6
     End Sub
     Sub GraphForm6(Index As Short) ' desenhar gráfico de barras representando as abundâncias relativas dos isótopos de cada elemento       
         ' Desenhar o grafo em Form6 correpondente à abundância relativa de cada isótopo.
-        Dim Buff As Short, YOrigem As Short, Temp As String, MyBrush As SolidBrush, FreeFont, FontElemSimb, FontNormal As Font
-        Dim X1, Y1 As Graphics, MyPen, PenV As Pen, RigthTab As Short, A1 As Short, B1 As Short, C1 As Short, AA1 As String, GrafOffset As Short
-        Dim Escala As Double, MaxI As Double, NIs As Short, MenosDez As Short
+        Dim Buff As Short, YOrigem As Short, Temp As String, FreeFont, FontElemSimb, FontNormal As Font
+        Dim X1 As Graphics, MyPen, PenV As Pen, RigthTab As Short, A1 As Short, C1 As Short, AA1 As String, GrafOffset As Short
+        Dim Escala As Double, MaxI As Double, MenosDez As Short
         RigthTab = 5  ' Margem direita me pixels do Gráfico de Barras
         YOrigem = 115 ' Ordenada de origem do Gráfico de Barras
         GrafOffset = 60 ' Distância horizontal da origem do gráfico à esquerda da picturebox (Offset)

@@ -459,25 +459,21 @@ FimTick:
     ''' </summary>
     Sub CopyClip(ByVal hMDC As IntPtr)
         ' Copy the picture to the clipboard.
-        Dim hMem As IntPtr
-        Dim bolDummy As Integer
 
         OpenClipboard(Me.Handle)
         EmptyClipboard()
-        hMem = SetClipboardData(CF_ENHMETAFILE, hMDC)
-        bolDummy = CloseClipboard()
+        SetClipboardData(CF_ENHMETAFILE, hMDC)
+        CloseClipboard()
         ' Both copy routines take an enhanced metafile handle and send it the same way. Once set,
         ' the handle belongs to the clipboard, which frees it.
     End Sub
     Sub CopyClip2(ByVal hMDC As IntPtr)
         ' Copy the picture to the clipboard.
-        Dim hMem As IntPtr
-        Dim bolDummy As Integer
 
         OpenClipboard(Me.Handle)
         EmptyClipboard()
-        hMem = SetClipboardData(CF_ENHMETAFILE, hMDC)
-        bolDummy = CloseClipboard()
+        SetClipboardData(CF_ENHMETAFILE, hMDC)
+        CloseClipboard()
     End Sub
 
     Private Sub CopyMassSpectrumWithoutTheNameOfTheSubstanceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyMassSpectrumWithoutTheNameOfTheSubstanceToolStripMenuItem.Click

@@ -240,8 +240,6 @@ Sub MetaFileCreation()
 Dim mvr As IntPtr
 Dim mhemf As Integer
 Dim rectAreaOrig As RECT
-Dim Lpresult As Integer
-Dim status, status2 As Object
 Dim w1, h1 As Single
 Dim hDC As Integer = CInt(GetDC(0))
 Dim FormulaLeft, Tsx, Tsy, Hres, Vres, LogPx, LogPy As Integer
@@ -289,17 +287,7 @@ If mhemf <> 0 Then
 If CopyName = True And IsNothing(Form7.PictureBox2.Image) = False Then
     mvr = GetEnhMetaFile(FilNamCopy)
     PlayEnhMetaFile(mhemf, mvr, FormulaRect)
-    Lpresult = DeleteEnhMetaFile(mvr)
-    If Lpresult = 0 Then
-        status = "The metafile could not be deleted."
-    Else
-        status = "The metafile was successfully deleted."
-    End If
-    If IsNothing(FormulaMetafile) = True Then
-        status2 = "The file 'FormulaMetafile' is empty."
-    Else
-        status2 = "The file 'FormulaMetafile' is not empty."
-    End If
+    DeleteEnhMetaFile(mvr)
 End If
 Else
     MsgBox("NECA DE PITIBIRIBA")
@@ -466,7 +454,6 @@ Public Sub PasteFormulaPicture()
 Dim FormulaStream As IO.MemoryStream
 Dim lpemhMeta, lpemhMOrig As IntPtr
 Dim hDCref2, hemf As IntPtr
-Dim resultPE As Integer
 Dim lpemhCopy As Integer
 Dim RestoreClipboard As Boolean
 If IsClipboardFormatAvailable(CF_ENHMETAFILE) = 0 Then
@@ -509,7 +496,7 @@ If hemf <> 0 Then
     'Set the first extent to the overall metafile dimensions.
     SetWindowExtEx(hemf, rectAreaClip.RightR - rectAreaClip.LeftR, rectAreaClip.BottomR - rectAreaClip.TopR, 0)
     SetViewportExtEx(hemf, Mylpemh.rclBounds.RightR - Mylpemh.rclBounds.LeftR, Mylpemh.rclBounds.BottomR - Mylpemh.rclBounds.TopR, 0)
-    resultPE = PlayEnhMetaFile(hemf, lpemhMeta, rectAreaClip)
+    PlayEnhMetaFile(hemf, lpemhMeta, rectAreaClip)
 Else
     MsgBox("NECA DE PITIBIRIBA")
 End If
