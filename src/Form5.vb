@@ -60,11 +60,11 @@ Public Class Form5
         End If
 
         Dim PsX As Int16
-        Dim SzL4 As SizeF
+        Dim SymbolSize As SizeF
         PsX = 10
         GrWhite.DrawString(ElSymb(Index), ftLbEl, Brushes.White, PsX, 10)  'ElSymb(Index) provides the element symbol
-        SzL4 = GrWhite.MeasureString(ElSymb(Index), ftLbEl)
-        PsX = PsX + Int(SzL4.Width) - 4  'next label on the right end of previous one, taking offset and spacing into account
+        SymbolSize = GrWhite.MeasureString(ElSymb(Index), ftLbEl)
+        PsX = PsX + Int(SymbolSize.Width) - 4  'next label on the right end of previous one, taking offset and spacing into account
         GrWhite.DrawString(ShowPlus, ftLbEl2, Brushes.White, PsX, 5)
 
         GrWhite.DrawLine(pnBl, MinX, 200, PictureBox1.Width - MinY, 200)   'horizontal base line
@@ -90,7 +90,7 @@ Public Class Form5
             'Draw a line for each data.
             Dim MaWidth As Int16   'mass number width, in pixels, outwards from original position
             Dim IsoTotHeight As Int16   'top of the isotope's peak; smaller values are higher
-            Dim Ti11 As Int16
+            Dim LabelShift As Int16
             For I As Int16 = 1 To NIsot(Index)
                 ' Peaks sit 25 px apart per mass unit from the first isotope, so mass 13 after 12
                 ' lands at x 125.
@@ -99,13 +99,13 @@ Public Class Form5
                 GrWhite.DrawLine(pnBl, OffSet1W + MaWidth, 200, OffSet1W + MaWidth, IsoTotHeight) 'vertical line from lowest to highest
                 ' Shifts the label left by about half its width for one, two or three digits.
                 If IsotMassNumb(Index, I) < 10 Then
-                    Ti11 = 6
+                    LabelShift = 6
                 ElseIf IsotMassNumb(Index, I) > 9 And IsotMassNumb(Index, I) < 100 Then
-                    Ti11 = 9
+                    LabelShift = 9
                 Else
-                    Ti11 = 12
+                    LabelShift = 12
                 End If
-                GrWhite.DrawString(CStr(IsotMassNumb(Index, I)), ftLb, Brushes.White, (OffSet1W + MaWidth) - Ti11, IsoTotHeight - 18)
+                GrWhite.DrawString(CStr(IsotMassNumb(Index, I)), ftLb, Brushes.White, (OffSet1W + MaWidth) - LabelShift, IsoTotHeight - 18)
             Next I
         End If
         GrWhite.Dispose() : pnBl.Dispose() : ftLb.Dispose() : ftLbEl.Dispose() : ftLbEl2.Dispose()

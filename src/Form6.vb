@@ -476,7 +476,7 @@ Public Class Form6
     Sub GraphForm6(Index As Short) ' desenhar gráfico de barras representando as abundâncias relativas dos isótopos de cada elemento       
         ' Desenhar o grafo em Form6 correpondente à abundância relativa de cada isótopo.
         Dim Buff As Short, YOrigem As Short, Temp As String, FreeFont, FontElemSimb, FontNormal As Font
-        Dim X1 As Graphics, MyPen, PenV As Pen, RigthTab As Short, A1 As Short, C1 As Short, AA1 As String, GrafOffset As Short
+        Dim X1 As Graphics, MyPen, PenV As Pen, RigthTab As Short, A1 As Short, C1 As Short, ChargeSign As String, GrafOffset As Short
         Dim Escala As Double, MaxI As Double, MenosDez As Short
         RigthTab = 5  ' Margem direita me pixels do Gráfico de Barras
         YOrigem = 115 ' Ordenada de origem do Gráfico de Barras
@@ -498,15 +498,15 @@ Public Class Form6
         ' even-numbered element leaves an odd count and the ion is marked "+·" as a radical
         ' cation.
         If AtNumb(Index) / 2 - Int(AtNumb(Index) / 2) = 0 Then
-            AA1 = "+·"
+            ChargeSign = "+·"
         Else
-            AA1 = "+"
+            ChargeSign = "+"
         End If
         C1 = 5
         X1.DrawString(ElSymb(Index), FreeFont, Brushes.Black, C1, 5)
         ' The charge sign goes just after the measured width of the symbol, pulled back 4 pixels.
         C1 = C1 + Int(X1.MeasureString(ElSymb(Index), FreeFont).Width) - 4
-        X1.DrawString(AA1, FontNormal, Brushes.Black, C1, 2)
+        X1.DrawString(ChargeSign, FontNormal, Brushes.Black, C1, 2)
         ' The axis spans 20 mass units at 5 pixels each, from GrafOffset to GrafOffset + 100;
         ' isotopes more than 20 units above MenosDez fall past its right end.
         X1.DrawLine(MyPen, GrafOffset - 10, YOrigem, GrafOffset + 20 * RigthTab + 10, YOrigem)

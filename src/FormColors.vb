@@ -89,7 +89,7 @@ Public Class FormColors
 
         ' This does the same conversion as RGBFromHSLWin32, but returns the channels unpacked.
         Dim V1, V2, V3 As Single
-        Dim H43 As Single
+        Dim HueFraction As Single
         Dim var_R, var_G, var_B As Single
         Dim R, G, B, i As Short
         Dim var_H As Single = H Mod 360
@@ -98,10 +98,10 @@ Public Class FormColors
 
         i = Int(var_H / 60)
 
-        H43 = var_H / 60 - i
+        HueFraction = var_H / 60 - i
         V1 = var_L * (1 - var_S)
-        V2 = var_L * (1 - H43 * var_S)
-        V3 = var_L * (1 - (1 - H43) * var_S)
+        V2 = var_L * (1 - HueFraction * var_S)
+        V3 = var_L * (1 - (1 - HueFraction) * var_S)
 
         If i = 0 Then var_R = var_L : var_G = V3 : var_B = V1
 
@@ -131,7 +131,7 @@ Public Class FormColors
 
 
         Dim V1, V2, V3 As Single
-        Dim H43 As Single
+        Dim HueFraction As Single
         Dim var_R, var_G, var_B As Single
         Dim var_H As Single = H Mod 360
         Dim var_S As Single = S / 100
@@ -141,15 +141,15 @@ Public Class FormColors
         Dim R, G, B, i As Short
 
 
-        ' Int rounds down, so i is the 60-degree sector and H43 is the fraction through it, from 0
-        ' up to just below 1. S and L are percentages. H is an angle taken modulo 360 above, so i
-        ' runs from 0 to 5 for any H from 0 up.
+        ' Int rounds down, so i is the 60-degree sector and HueFraction is the fraction through it,
+        ' from 0 up to just below 1. S and L are percentages. H is an angle taken modulo 360 above,
+        ' so i runs from 0 to 5 for any H from 0 up.
         i = Int(var_H / 60)
 
-        H43 = var_H / 60 - i
+        HueFraction = var_H / 60 - i
         V1 = var_L * (1 - var_S)
-        V2 = var_L * (1 - H43 * var_S)
-        V3 = var_L * (1 - (1 - H43) * var_S)
+        V2 = var_L * (1 - HueFraction * var_S)
+        V3 = var_L * (1 - (1 - HueFraction) * var_S)
 
         If i = 0 Then var_R = var_L : var_G = V3 : var_B = V1
         If i = 1 Then var_R = V2 : var_G = var_L : var_B = V1

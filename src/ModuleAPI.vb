@@ -127,7 +127,7 @@ Sub ScaleTraceAPI(HpDC As IntPtr)
 Dim TextColorBack, TextColorFore As Integer, PenColorBack As Integer
 Dim hPen, hFont, hFontNX, hFontNY, hFontnm1, hpc, hpc2 As Integer, xtext As Integer
 Dim j As Short
-Dim SoubrSt As String = "MS Analyzer"
+Dim ProgramName As String = "MS Analyzer"
 If NPeaks = 0 Then Exit Sub
 PenColorBack = ColorTranslator.ToWin32(Color.Black)
 hPen = CreatePen(PS_SOLID, 0, PenColorBack)
@@ -197,7 +197,7 @@ End If
     TextOut(HpDC, LV - 15, BSL + 7, "m /z", 4)
     SelectObject(HpDC, hFontnm1)
     SetTextColor(HpDC, TextColorFore)
-    TextOut(HpDC, 10, BSL + 25, SoubrSt, Len(SoubrSt))
+    TextOut(HpDC, 10, BSL + 25, ProgramName, Len(ProgramName))
     ' Each object is reselected out of the DC before DeleteObject, because an object still
     ' selected into a DC should not be deleted.
     SelectObject(HpDC, hpc)
@@ -347,7 +347,7 @@ Dim Ao As Short, Bo As Short, Do1 As Short
 Dim Io, xa, yi, c As Short
 Dim vmultCont As Double
 Dim Eletext As String
-Dim lett1 As String
+Dim ChargeSign As String
 PenColorBack = ColorTranslator.ToWin32(Color.Black)
 hPen = CreatePen(PS_SOLID, 0, PenColorBack)
 hpc = SelectObject(HpDC, hPen)
@@ -371,9 +371,9 @@ Dim TStr As SizeF
 ' An even atomic number gets a middle dot after the plus sign, and an odd one gets the plus sign
 ' alone.
 If AtNumb(Index) / 2 - Int(AtNumb(Index) / 2) = 0 Then
-    lett1 = "+" & "·"
+    ChargeSign = "+" & "·"
 Else
-    lett1 = "+"
+    ChargeSign = "+"
 End If
 Dim xa2 As Short
 xa2 = DH
@@ -384,7 +384,7 @@ TextOut(HpDC, xa2, DH, Eletext, Len(Eletext))
 TStr = g.MeasureString(Eletext, FontF)
 xa2 = xa2 + Int(TStr.Width - 4)
 SelectObject(HpDC, hFontLabel1)
-TextOut(HpDC, xa2, DH - 3, lett1, Len(lett1))
+TextOut(HpDC, xa2, DH - 3, ChargeSign, Len(ChargeSign))
 SelectObject(HpDC, hFontMIso)
 MoveToEx(HpDC, BSL - 10, Bo, 0)
 LineTo(HpDC, BSL + 20 * Ao + 10, Bo)
