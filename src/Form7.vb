@@ -566,7 +566,7 @@ Partial Public Class Form7
     ''' </summary>
     Private Sub PictureBox2_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
                   Handles PictureBox2.LocationChanged
-        PictureBox3.Location = (PictureBox2.Location)
+        PictureBox3.Location = PictureBox2.Location
     End Sub
 
     ''' <summary>
