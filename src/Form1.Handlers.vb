@@ -534,6 +534,8 @@ Partial Public Class Form1
             Button3.Enabled = False : Button5.Enabled = False : Button6.Enabled = False : Button7.Enabled = False
             MDIParent1.MenuStrip.Enabled = False
         Else
+            ' Off the new row first: removed while current, it leaves Mono's grid misnumbered.
+            DataGridView1.CurrentCell = Nothing
             DataGridView1.AllowUserToAddRows = False
             DataGridView1.AllowUserToDeleteRows = False
             Dim J As Short

@@ -58,23 +58,27 @@ Public Class Spectrum
 
     <Fact> Sub TypeInDataThenPlot()
         UI(Sub()
-               Answer("OK") : Click(F.Form1.Button4)
-               Assert.Equal("End Typing", F.Form1.Button4.Text)
-               Assert.Empty(Grid())
                Dim g = F.Form1.DataGridView1
-               For Each cells In {({"43", "50"}), ({"58", "100"})} ' typed into the new row's editing box
-                   Dim r = g.NewRowIndex
-                   For c = 1 To 2
-                       g.CurrentCell = g(c, r) : g.BeginEdit(True)
-                       g.EditingControl.Text = cells(c - 1) : g.EndEdit()
+               For Each name In {"Typed Substance", "Typed Again"} ' issue #26: typing ended on the new row, then again
+                   Answer("OK") : Click(F.Form1.Button4)
+                   g.Refresh()
+                   Assert.Equal("End Typing", F.Form1.Button4.Text)
+                   Assert.Empty(Grid())
+                   For Each cells In {({"43", "50"}), ({"58", "100"})} ' typed into the new row's editing box
+                       Dim r = g.NewRowIndex
+                       For c = 1 To 2
+                           g.CurrentCell = g(c, r) : g.BeginEdit(True)
+                           g.EditingControl.Text = cells(c - 1) : g.EndEdit()
+                       Next
                    Next
+                   g.CurrentCell = g(1, g.NewRowIndex) ' where the last Tab leaves it
+                   Answer("OK", name) : Click(F.Form1.Button4)
+                   Assert.Equal("Type In Data", F.Form1.Button4.Text)
+                   Assert.Equal(name, NameOfSpecSubs)
+                   Assert.Equal(2, NPeaks)
+                   Assert.Equal({0, 43.0, 58.0}, GX)
+                   Assert.Equal({0, 50.0, 100.0}, GY)
                Next
-               Answer("OK", "Typed Substance") : Click(F.Form1.Button4)
-               Assert.Equal("Type In Data", F.Form1.Button4.Text)
-               Assert.Equal("Typed Substance", NameOfSpecSubs)
-               Assert.Equal(2, NPeaks)
-               Assert.Equal({0, 43.0, 58.0}, GX)
-               Assert.Equal({0, 50.0, 100.0}, GY)
            End Sub)
     End Sub
 
