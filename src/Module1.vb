@@ -189,7 +189,8 @@ Module Module1
             Dim Z As Short = AtNumbF(j)
             Dim NI As Short = NIsot(Z)
             Dim IsoNom(Math.Max(CInt(NI), 1)) As Integer, IsoMass(Math.Max(CInt(NI), 1)) As Double, IsoProb(Math.Max(CInt(NI), 1)) As Double
-            If NI = 0 Then
+            ' An element with no isotopes, or with no abundances, counts its main isotope alone.
+            If NI = 0 OrElse MainIsotAbund(Z) = 0 Then
                 NI = 1
                 IsoMass(1) = If(MainIsotMass(Z) > 0, MainIsotMass(Z), AvAtMass(Z))
                 IsoNom(1) = CInt(Math.Round(IsoMass(1)))

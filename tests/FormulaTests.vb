@@ -77,6 +77,26 @@ Public Class FormulaTests
                   End Sub)
     End Sub
 
+    ''' <summary>Issue #28: an element whose abundances are all zero or blank counts its main isotope alone.</summary>
+    <Fact> Sub ElementWithoutAbundancesCountsItsMainIsotopeAlone()
+        OnPage(2, Sub()
+                      Dim g = F.Form10.DataGridView1
+                      Dim k = g.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "3").Index
+                      Dim abund = {g(11, k).Value, g(11, k + 1).Value}
+                      Try
+                          g(11, k).Value = "0" : g(11, k + 1).Value = "0" ' Li without abundances
+                          F.Form10.LoadElementsData()
+                          Enter("LiH")
+                          Assert.Equal(7.022947827, Value(F.Form1.Label10), 9)
+                          Assert.Equal(1, NpkNovo)
+                          Assert.Equal(7.022947827, MolWNovo(1), 9)
+                      Finally
+                          g(11, k).Value = abund(0) : g(11, k + 1).Value = abund(1)
+                          F.Form10.LoadElementsData()
+                      End Try
+                  End Sub)
+    End Sub
+
     <Fact> Sub CheckedCharactersDigitsAndSymbolsStopWithAMessage()
         OnPage(2, Sub()
                       Enter("C2H6")
