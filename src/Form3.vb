@@ -431,6 +431,9 @@ Public Class Form3
                 DG2.Rows(i).Cells(k + 1).Style.ForeColor = Color.Black
             Next i
         Next k
+        ' Mono repaints no cell whose style changes; both tables are painted once the calling
+        ' handler returns, with the colours it sets after this call too.
+        DG1.Invalidate() : DG2.Invalidate()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -38,6 +38,23 @@ Public Class PeakClickTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Waits until each cell shows its style's back colour on the screen (as the colour of most of
+    ''' its pixels), since Mono repaints no cell whose style changes (issue #27).
+    ''' </summary>
+    Shared Sub AssertShown(ParamArray cells As DataGridViewCell())
+        For Each c In cells
+            Dim g = c.DataGridView, r = g.RectangleToScreen(g.GetCellDisplayRectangle(c.ColumnIndex, c.RowIndex, False))
+            WaitFor(Function()
+                        Using b As New Bitmap(r.Width, r.Height), s = Graphics.FromImage(b)
+                            s.CopyFromScreen(r.Location, Point.Empty, r.Size)
+                            Return Enumerable.Range(0, r.Width * r.Height).GroupBy(Function(i) b.GetPixel(i Mod r.Width, i \ r.Width).ToArgb()).
+                                OrderByDescending(Function(x) x.Count()).First().Key = c.Style.BackColor.ToArgb()
+                        End Using
+                    End Function, 3000)
+        Next
+    End Sub
+
     <Fact> Sub PeakClickListsIonsAndColoursFragmentWithItsChild()
         UI(Sub()
                ClickPeak(25)
@@ -83,6 +100,17 @@ Public Class PeakClickTests
                    Click(clear)
                    AssertPlain()
                Next
+               F.Form3.Hide()
+           End Sub)
+    End Sub
+
+    <Fact> Sub SecondParentAndClearShowTheirColoursAtOnce()
+        UI(Sub()
+               ClickPeak(13) ' 69
+               Dim cells = {Cell(0, "[C3O2]+·"), Cell(0, "[C4H4O]+·"), F.Form3.DataGridView1(0, 0), F.Form3.DataGridView1(0, 1)}
+               ClickParent("[C4H5O]+") : AssertShown(cells)
+               ClickParent("[C3HO2]+") : AssertShown(cells)
+               Click(F.Form3.ClearToolStripMenuItem) : AssertShown(cells)
                F.Form3.Hide()
            End Sub)
     End Sub
