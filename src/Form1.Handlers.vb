@@ -52,14 +52,14 @@ Partial Public Class Form1
         Dim X As Short = 2
         For J = 1 To NAtTotF
             G.DrawString(SymbF(J), FNum, Brushes.Black, X, 2)
-            ' MeasureString includes padding on both sides. Subtracting 4 closes the gap before
-            ' the next symbol or subscript, and Int truncates the width.
-            X += Int(G.MeasureString(SymbF(J), FNum).Width) - 4
+            ' The typographic width leaves out the padding of a plain MeasureString, so the next
+            ' symbol or subscript starts where this one ends; Int truncates the width.
+            X += Int(G.MeasureString(SymbF(J), FNum, PointF.Empty, StringFormat.GenericTypographic).Width)
             ' A count of 1 is implied, so only counts above 1 are drawn, smaller and lower at
             ' y=12.
             If NumbElF(J) > 1 Then
                 G.DrawString(NumbElF(J), FSmall, Brushes.Black, X, 12)
-                X += Int(G.MeasureString(NumbElF(J), FSmall).Width) - 4
+                X += Int(G.MeasureString(NumbElF(J), FSmall, PointF.Empty, StringFormat.GenericTypographic).Width)
             End If
         Next
         G.Dispose() : FNum.Dispose() : FSmall.Dispose()
@@ -355,6 +355,7 @@ Partial Public Class Form1
         NLoop = 0
         FNLoop(1)
         Application.DoEvents()
+        DataGridView2.AutoResizeColumns() ' sized once the table is full, as in CalcularIsotopos
         ' FromMolW is True only while the molecular-weight search runs.
         FromMolW = False
         FormWait.Close() : Cursor.Current = Cursors.Default

@@ -63,8 +63,8 @@ Public Class Form5
         Dim SymbolSize As SizeF
         PsX = 10
         GrWhite.DrawString(ElSymb(Index), ftLbEl, Brushes.White, PsX, 10)  'ElSymb(Index) provides the element symbol
-        SymbolSize = GrWhite.MeasureString(ElSymb(Index), ftLbEl)
-        PsX = PsX + Int(SymbolSize.Width) - 4  'next label on the right end of previous one, taking offset and spacing into account
+        SymbolSize = GrWhite.MeasureString(ElSymb(Index), ftLbEl, PointF.Empty, StringFormat.GenericTypographic)
+        PsX = PsX + Int(SymbolSize.Width)  'next label on the right end of previous one (typographic width, without padding)
         GrWhite.DrawString(ShowPlus, ftLbEl2, Brushes.White, PsX, 5)
 
         GrWhite.DrawLine(pnBl, MinX, 200, PictureBox1.Width - MinY, 200)   'horizontal base line

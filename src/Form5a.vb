@@ -44,10 +44,10 @@ Public Class Form5a
         W = 2
         For i = 1 To NAtTotF
             MyGraph.DrawString(SymbF(i), ArialBox, Brushes.White, W, 2)
-            W = W + Int(MyGraph.MeasureString(SymbF(i), ArialBox).Width) - 4
+            W = W + Int(MyGraph.MeasureString(SymbF(i), ArialBox, PointF.Empty, StringFormat.GenericTypographic).Width)
             If NumbElF(i) > 1 Then
                 MyGraph.DrawString(NumbElF(i), ArialBox10, Brushes.White, W, 12)  'for subscripts
-                W = W + Int(MyGraph.MeasureString(NumbElF(i), ArialBox10).Width) - 4
+                W = W + Int(MyGraph.MeasureString(NumbElF(i), ArialBox10, PointF.Empty, StringFormat.GenericTypographic).Width)
             End If
         Next i
         MyGraph.DrawString(CargaRad, ArialBox10, Brushes.White, W, -2) 'adding charge as a superscript

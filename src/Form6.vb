@@ -504,8 +504,8 @@ Public Class Form6
         End If
         C1 = 5
         X1.DrawString(ElSymb(Index), FreeFont, Brushes.Black, C1, 5)
-        ' The charge sign goes just after the measured width of the symbol, pulled back 4 pixels.
-        C1 = C1 + Int(X1.MeasureString(ElSymb(Index), FreeFont).Width) - 4
+        ' The charge sign goes just after the symbol's typographic width, which has no padding.
+        C1 = C1 + Int(X1.MeasureString(ElSymb(Index), FreeFont, PointF.Empty, StringFormat.GenericTypographic).Width)
         X1.DrawString(ChargeSign, FontNormal, Brushes.Black, C1, 2)
         ' The axis spans 20 mass units at 5 pixels each, from GrafOffset to GrafOffset + 100;
         ' isotopes more than 20 units above MenosDez fall past its right end.

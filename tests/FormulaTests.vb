@@ -36,6 +36,12 @@ Public Class FormulaTests
         Return 0
     End Function
 
+    ''' <summary>Columns from the first to the last that differ from the picture's corner.</summary>
+    Shared Function InkWidth(b As Bitmap) As Integer
+        Dim ink = Enumerable.Range(0, b.Width).Where(Function(x) Enumerable.Range(0, b.Height).Any(Function(y) b.GetPixel(x, y) <> b.GetPixel(0, 0))).ToList()
+        Return ink.Last() - ink.First() + 1
+    End Function
+
     <Fact> Sub C9H14O2GivesMassesPeaksTableRowAndGraph()
         OnPage(2, Sub()
                       F.Form5a.PictureBox1.Image = Nothing
@@ -58,6 +64,14 @@ Public Class FormulaTests
                       Click(F.Form1.Button12) ' lists the table's formulas in Form4
                       Assert.Equal("0" & vbTab & "C9H14O2", F.Form4.RichTextBox2.Text.Trim())
                       F.Form4.Hide()
+                      ' Issue #31: each symbol starts where the one before ends, so the picture's ink
+                      ' is as wide as "LiH" drawn at once (less the truncation of two advances).
+                      Enter("LiH")
+                      Dim one As New Bitmap(200, 40)
+                      Using g = Graphics.FromImage(one), f As New Font("Arial", 14)
+                          g.Clear(Color.White) : g.DrawString("LiH", f, Brushes.Black, 2, 2)
+                      End Using
+                      Assert.InRange(InkWidth(F.Form1.PictureBox1.Image), InkWidth(one) - 2, InkWidth(one) + 2)
                   End Sub)
     End Sub
 

@@ -44,6 +44,8 @@ Public Class SearchTests
                        AssertReadable(F.Form1.DataGridView3)
                        Assert.Equal(ions, F.Form4.CheckedListBox1.Items.Cast(Of Object).Select(Function(x) CStr(x)))
                        Click(F.Form1.RadioButton18) ' with isotope peaks
+                       Search(28.03) ' CO, then C2H4 with a wider ion (#31)
+                       AssertReadable(F.Form1.DataGridView2)
                        Search(154.15)
                        Click(F.Form1.RadioButton17)
                        Assert.Equal(Found154, F.Form1.DataGridView2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
