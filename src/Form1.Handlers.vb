@@ -362,7 +362,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' The timer disables itself first, so each Enabled = True yields a single tick.
+        ' While MDIParent1's Timer1 has not yet loaded the element symbols, the timer stays on and
+        ' ticks again; then it disables itself first, so each Enabled = True yields a single sort.
+        If ElSymb(1) = "" Then Exit Sub
         Timer1.Enabled = False
         Form6.OrdenarSelectedElements()
     End Sub

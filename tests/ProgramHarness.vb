@@ -52,7 +52,11 @@ Friend Module ProgramHarness
         Dim run = Pump.BeginInvoke(Sub()
                                        Try
                                            Answers.Clear() : Messages.Clear() : Errors.Clear()
-                                           If Not F.MDIParent1.Visible Then F.MDIParent1.Show()
+                                           If Not F.MDIParent1.Visible Then
+                                               ' A start as slow as on a busy machine: Form11, which MDIParent1_Load shows after Form1, loads in 1 s (#34).
+                                               AddHandler F.Form11.Load, Sub() Thread.Sleep(1000)
+                                               F.MDIParent1.Show()
+                                           End If
                                            WaitFor(Function() ElSymb(6) = "C")
                                            body()
                                            If Errors.Count > 0 Then Throw New AggregateException(Errors)
