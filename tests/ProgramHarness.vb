@@ -27,9 +27,9 @@ Friend Module ProgramHarness
     End Property
 
     ''' <summary>
-    ''' Runs body on the UI thread, once the program has started and its Timer1 has loaded the
-    ''' elements; fails on an exception, on an error of the program's handlers or on an answer left
-    ''' unused.
+    ''' Runs body on the UI thread, once the program has started, its Timer1 has loaded the elements
+    ''' and Form1's Timer1 has sorted the selected ones; fails on an exception, on an error of the
+    ''' program's handlers or on an answer left unused.
     ''' </summary>
     Public Sub UI(body As Action, Optional seconds As Integer = 120)
         SyncLock Answers
@@ -53,11 +53,11 @@ Friend Module ProgramHarness
                                        Try
                                            Answers.Clear() : Messages.Clear() : Errors.Clear()
                                            If Not F.MDIParent1.Visible Then
-                                               ' A start as slow as on a busy machine: Form11, which MDIParent1_Load shows after Form1, loads in 1 s (#34).
+                                               ' Slow as on a busy machine (#34): Form11, shown after Form1, loads in 1 s.
                                                AddHandler F.Form11.Load, Sub() Thread.Sleep(1000)
                                                F.MDIParent1.Show()
                                            End If
-                                           WaitFor(Function() ElSymb(6) = "C")
+                                           WaitFor(Function() ElSymb(6) = "C" AndAlso Not F.Form1.Timer1.Enabled)
                                            body()
                                            If Errors.Count > 0 Then Throw New AggregateException(Errors)
                                            If Answers.Count > 0 Then Throw New InvalidOperationException("no dialog took the answer " & Answers.Peek()(0))

@@ -11,8 +11,7 @@ Public Class StartTests
                Assert.Equal(26, NPeaks)
                Assert.NotNull(F.Form7.PictureBox1.Image)
                Assert.EndsWith("Isophorone Oxide", F.MDIParent1.Text)
-               WaitFor(Function() Not F.Form1.Timer1.Enabled) ' the selected elements sorted once the start is over (#34)
-               Assert.Equal("C H O", SearchTests.Slots())
+               Assert.Equal("C H O", SearchTests.Slots()) ' sorted once the elements are loaded (#34)
            End Sub)
     End Sub
 End Class
